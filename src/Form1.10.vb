@@ -103,7 +103,7 @@ Partial Public Class Form1
                 End If
 
                 'Plot-Datei aufsplitten in Dateiname und Dateipfad
-                strPfadName = PlotDateiZiel.Substring(0, PlotDateiZiel.LastIndexOf("\"))
+                strPfadName = PlotDateiZiel.Substring(0, PlotDateiZiel.LastIndexOfAny("\/"))
 
                 'Plotdatei-Ziel weitestgehend zusammenbasteln
                 Dim PlotDateiName As New System.IO.FileInfo(PlotDateiZiel)
@@ -450,10 +450,10 @@ Partial Public Class Form1
 
             ' Dateiname aufsplitten
             Dim strDateiname As String = strPlotDateiQuelle
-            Dim strPfadName As String = strDateiname.Substring(0, strDateiname.LastIndexOf("\"))
+            Dim strPfadName As String = strDateiname.Substring(0, strDateiname.LastIndexOfAny("\/"))
             ' This keeps the name between the last "\" and the last ".". "c:\p\a.b.plt" gives
             ' "a.b". A name without a dot gives a negative length, which goes to CMDLineError.
-            strDateiname = strDateiname.Substring(strDateiname.LastIndexOf("\") + 1, strDateiname.LastIndexOf(".") - strDateiname.LastIndexOf("\") - 1)
+            strDateiname = strDateiname.Substring(strDateiname.LastIndexOfAny("\/") + 1, strDateiname.LastIndexOf(".") - strDateiname.LastIndexOfAny("\/") - 1)
 
             ' gewählte Plot-Datei öffnen
             AxScviewer3.LoadFile(strPlotDateiQuelle)

@@ -208,7 +208,7 @@ Partial Public Class Form1
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             strPenSetFile = OpenFileDialog1.FileName
             ' Only the folder is remembered, so C:\pens\a.xml stores C:\pens.
-            My.Settings.FD_PenSetFile = strPenSetFile.Substring(0, strPenSetFile.LastIndexOf("\"))
+            My.Settings.FD_PenSetFile = strPenSetFile.Substring(0, strPenSetFile.LastIndexOfAny("\/"))
             My.Settings.PersonalPenSettingsCurrent = OpenFileDialog1.FileName
             CheckPenSetFile()
         Else
@@ -291,7 +291,7 @@ Partial Public Class Form1
     Public Function FileFromPath(ByVal strPath As String) As String
         ' "C:\a\b.plt" gives "b.plt". With no backslash, LastIndexOf returns -1 and the whole
         ' string is returned.
-        Dim strFile As String = strPath.Substring((strPath.LastIndexOf("\")) + 1, (strPath.Length) - strPath.LastIndexOf("\") - 1)
+        Dim strFile As String = strPath.Substring((strPath.LastIndexOfAny("\/")) + 1, (strPath.Length) - strPath.LastIndexOfAny("\/") - 1)
         Return strFile
     End Function
 
@@ -376,7 +376,7 @@ Partial Public Class Form1
 
             If Me.SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-                My.Settings.FD_PV_ExportPlotFile = SaveFileDialog1.FileName.Substring(0, SaveFileDialog1.FileName.LastIndexOf("\"))
+                My.Settings.FD_PV_ExportPlotFile = SaveFileDialog1.FileName.Substring(0, SaveFileDialog1.FileName.LastIndexOfAny("\/"))
                 My.Settings.PV_FilterIndex = SaveFileDialog1.FilterIndex
 
                 Me.Cursor = Cursors.WaitCursor
@@ -509,7 +509,7 @@ Partial Public Class Form1
             If Me.OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                 ' The folder is remembered even if the file is then rejected as not a plot file.
-                My.Settings.FD_PV_OpenCompareFile = OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOf("\"))
+                My.Settings.FD_PV_OpenCompareFile = OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOfAny("\/"))
 
                 If CheckIfPlotFile(OpenFileDialog1.FileName) = True Then
 
@@ -522,7 +522,7 @@ Partial Public Class Form1
                         Viewer.AddCompareDocument(OpenFileDialog1.FileName)
                         ' Only the file name is kept for display; the full path is kept separately
                         ' in PlotViewerCompFull.
-                        PlotViewerCompFile(TabControl1.SelectedIndex) = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+                        PlotViewerCompFile(TabControl1.SelectedIndex) = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOfAny("\/") + 1)
                         PlotViewerCompFull(TabControl1.SelectedIndex) = OpenFileDialog1.FileName
                         TabSwitcher()
 

@@ -714,7 +714,7 @@ Partial Public Class Form1
                     ' The folder is everything before the last backslash. "C:\Plots\a.plt" gives
                     ' "C:\Plots", while a file in a drive root such as "C:\a.plt" gives just "C:"
                     ' with no trailing backslash.
-                    Button1.Text = FI.FullName.Substring(0, FI.FullName.LastIndexOf("\"))
+                    Button1.Text = FI.FullName.Substring(0, FI.FullName.LastIndexOfAny("\/"))
                     '------------------------------------------
                     If CheckIfPlotFile(FI.FullName) = True Then
                         '------------------------------------

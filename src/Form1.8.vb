@@ -356,7 +356,7 @@ Restart:
             End Select
 
             'Standard-Dateipfade festlegen
-            My.Settings.FD_PV_OpenPlotFile = PlotFile.Substring(0, PlotFile.LastIndexOf("\"))
+            My.Settings.FD_PV_OpenPlotFile = PlotFile.Substring(0, PlotFile.LastIndexOfAny("\/"))
             ' The plot, compare and export dialogs all start in the folder of the file just
             ' opened. PlotFile must contain a backslash, or Substring throws.
             My.Settings.FD_PV_OpenCompareFile = My.Settings.FD_PV_OpenPlotFile
@@ -383,10 +383,10 @@ Restart:
             Viewer.SetZoomType(1)
 
             'Verwendete Datei erfassen
-            PlotViewerPathName(TabControl1.SelectedIndex) = PlotFile.Substring(0, PlotFile.LastIndexOf("\"))
+            PlotViewerPathName(TabControl1.SelectedIndex) = PlotFile.Substring(0, PlotFile.LastIndexOfAny("\/"))
             ' These arrays are indexed by the tab index 1 to 3, set above. The tab text below
             ' reads the same entry.
-            PlotViewerFileName(TabControl1.SelectedIndex) = PlotFile.Substring(PlotFile.LastIndexOf("\") + 1)
+            PlotViewerFileName(TabControl1.SelectedIndex) = PlotFile.Substring(PlotFile.LastIndexOfAny("\/") + 1)
 
             'Tabtexte anpassen
             TabControl1.SelectedTab.Text = My.Resources.strPLOTVIEWER & " " & TabControl1.SelectedIndex & ": " & PlotViewerFileName(TabControl1.SelectedIndex)

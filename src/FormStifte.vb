@@ -303,7 +303,7 @@ Public Class FormStifte
         Dim MYRESPONSE As Windows.Forms.DialogResult = Me.SaveFileDialog1.ShowDialog
         If MYRESPONSE = Windows.Forms.DialogResult.OK Then
             ' Remembers only the folder, the part before the last backslash, for the next Save As.
-            My.Settings.FD_PenSetFile = SaveFileDialog1.FileName.Substring(0, SaveFileDialog1.FileName.LastIndexOf("\"))
+            My.Settings.FD_PenSetFile = SaveFileDialog1.FileName.Substring(0, SaveFileDialog1.FileName.LastIndexOfAny("\/"))
             My.Settings.PersonalPenSettingsCurrent = SaveFileDialog1.FileName
             Call SavePenSetFile()
             Label1.Text = Form1.FileFromPath(My.Settings.PersonalPenSettingsCurrent)

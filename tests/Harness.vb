@@ -1,0 +1,103 @@
+Imports System.Reflection
+
+''' <summary>
+''' Starts Form1 as the program does (its default instance, the one the other forms reach as
+''' Form1) and answers message boxes the way a user would: each one is recorded in Messages and
+''' answered with the next queued button text, or with its first button.
+''' </summary>
+Public Module Harness
+    Public Messages As New List(Of String)
+    Private ReadOnly Answers As New Queue(Of String)
+    Private WithEvents Clicker As Timer
+    Public Dialog As Action(Of Form)
+
+    Public ReadOnly Property Main As norvoRia.Form1
+        Get
+            Return norvoRia.My.MyProject.Forms.Form1
+        End Get
+    End Property
+
+    ''' <summary>Queues the buttons ("Yes", "No", "OK", "Cancel") that the next message boxes get.</summary>
+    Public Sub Answer(ParamArray buttons As String())
+        For Each b In buttons
+            Answers.Enqueue(b)
+        Next
+    End Sub
+
+    ''' <summary>Shows Form1, answering the evaluation prompt with No.</summary>
+    Public Function Start() As norvoRia.Form1
+        Answer("No")
+        Main.Show()
+        Application.DoEvents()
+        Return Main
+    End Function
+
+    Public Sub Reset()
+        If Clicker Is Nothing Then
+            Clicker = New Timer With {.Interval = 30}
+            Clicker.Start()
+        End If
+        For Each f In Application.OpenForms.Cast(Of Form).ToList()
+            Answer("No", "No")
+            f.Close()
+            f.Dispose()
+        Next
+        Answers.Clear()
+        Messages.Clear()
+        Dialog = Nothing
+    End Sub
+
+    Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
+        For Each f In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name = "MessageBoxForm" Then
+                Dim text As String = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                Messages.Add(text)
+                Dim wanted As String = If(Answers.Count > 0, Answers.Dequeue(), "")
+                Dim buttons = f.Controls.OfType(Of Button)().ToList()
+                Dim b = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = wanted)
+                If b Is Nothing Then b = buttons.First()
+                b.PerformClick()
+            ElseIf f.Modal AndAlso Dialog IsNot Nothing Then
+                Dim d = Dialog
+                Dialog = Nothing
+                d(f)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The last message box text, failing when none was shown.</summary>
+    Public Function LastMessage() As String
+        Assert.NotEmpty(Messages)
+        Return Messages.Last()
+    End Function
+
+    ''' <summary>A fresh folder of the test's own under the temp folder.</summary>
+    Public Function NewFolder() As String
+        Dim d As String = Path.Combine(Path.GetTempPath(), "pm-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    ''' <summary>Calls a Private member of Form1 (a handler or routine a user action starts).</summary>
+    Public Function CallPrivate(target As Object, name As String, ParamArray args As Object()) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)
+    End Function
+
+    Public Function Field(target As Object, name As String) As Object
+        Return target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(target)
+    End Function
+
+    ''' <summary>
+    ''' PM_CHILD mode: the process was started with a command line of the program's own; Form1 is
+    ''' started with it and what the job left is printed for the parent test to read.
+    ''' </summary>
+    Public Function Child() As Integer
+        Reset()
+        Dim f = Start()
+        Console.WriteLine("TAB=" & f.TabControl1.SelectedIndex & "|TITLE=" & f.TabControl1.SelectedTab.Text & "|FOLDER=" & f.Button1.Text & "|PAGES=" & If(f.Viewer Is Nothing, -1, f.Viewer.GetNumPages()) & "|CLOSED=" & f.IsDisposed)
+        For Each m In Messages
+            Console.WriteLine("MSG=" & m.Replace(vbCr, " ").Replace(vbLf, " "))
+        Next
+        Return 0
+    End Function
+End Module
