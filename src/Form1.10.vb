@@ -270,7 +270,7 @@ Partial Public Class Form1
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         ' This starts a new instance of the program with the current viewer file as its argument.
-        System.Diagnostics.Process.Start(Application.ExecutablePath, AxScviewerCurrentFile)
+        Process.Start(Application.ExecutablePath, AxScviewerCurrentFile)
     End Sub
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click

@@ -10,7 +10,7 @@ Public Class RawPrinterHelper
         psi.RedirectStandardOutput = True
         ' Die Datei geht über die Standardeingabe an lp, so gilt derselbe Pfad wie im Programm.
         Using Datei As IO.FileStream = IO.File.OpenRead(szFileName)
-            Using p As Process = Process.Start(psi)
+            Using p As System.Diagnostics.Process = System.Diagnostics.Process.Start(psi)
                 Try
                     Datei.CopyTo(p.StandardInput.BaseStream)
                     p.StandardInput.Close()
