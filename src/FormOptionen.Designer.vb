@@ -362,7 +362,6 @@ Partial Class FormOptionen
         Me.NumericUpDown1.Name = "NumericUpDown1"
         Me.NumericUpDown1.Size = New System.Drawing.Size(60, 20)
         Me.NumericUpDown1.TabIndex = 1
-        Me.NumericUpDown1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericUpDown1.Value = New Decimal(New Integer() {100, 0, 0, 0})
         '
         'Label3
@@ -421,7 +420,6 @@ Partial Class FormOptionen
         Me.NumericUpDown2.Name = "NumericUpDown2"
         Me.NumericUpDown2.Size = New System.Drawing.Size(60, 20)
         Me.NumericUpDown2.TabIndex = 1
-        Me.NumericUpDown2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericUpDown2.Value = New Decimal(New Integer() {100, 0, 0, 0})
         '
         'Label5

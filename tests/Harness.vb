@@ -3,13 +3,15 @@ Imports System.Reflection
 ''' <summary>
 ''' Starts Form1 as the program does (its default instance, the one the other forms reach as
 ''' Form1) and answers message boxes the way a user would: each one is recorded in Messages and
-''' answered with the next queued button text, or with its first button.
+''' answered with the next queued button text, or with its first button. Answers are posted, so
+''' that what a click opens is answered in turn.
 ''' </summary>
 Public Module Harness
     Public Messages As New List(Of String)
     Private ReadOnly Answers As New Queue(Of String)
     Private WithEvents Clicker As Timer
     Public Dialog As Action(Of Form)
+    Private ReadOnly Answered As New HashSet(Of Form)
 
     Public ReadOnly Property Main As norvoRia.Form1
         Get
@@ -49,18 +51,20 @@ Public Module Harness
 
     Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
+            If Answered.Contains(f) Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
+                Answered.Add(f)
                 Dim text As String = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                 Messages.Add(text)
                 Dim wanted As String = If(Answers.Count > 0, Answers.Dequeue(), "")
                 Dim buttons = f.Controls.OfType(Of Button)().ToList()
                 Dim b = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = wanted)
                 If b Is Nothing Then b = buttons.First()
-                b.PerformClick()
+                f.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
             ElseIf f.Modal AndAlso Dialog IsNot Nothing Then
                 Dim d = Dialog
                 Dialog = Nothing
-                d(f)
+                f.BeginInvoke(New MethodInvoker(Sub() d(f)))
             End If
         Next
     End Sub
@@ -89,15 +93,38 @@ Public Module Harness
 
     ''' <summary>
     ''' PM_CHILD mode: the process was started with a command line of the program's own; Form1 is
-    ''' started with it and what the job left is printed for the parent test to read.
+    ''' started with it (PM_ANSWERS: the message box answers, "No" by default; a modal form is
+    ''' closed) and what the job left is printed for the parent test to read.
     ''' </summary>
     Public Function Child() As Integer
         Reset()
-        Dim f = Start()
-        Console.WriteLine("TAB=" & f.TabControl1.SelectedIndex & "|TITLE=" & f.TabControl1.SelectedTab.Text & "|FOLDER=" & f.Button1.Text & "|PAGES=" & If(f.Viewer Is Nothing, -1, f.Viewer.GetNumPages()) & "|CLOSED=" & f.IsDisposed)
+        Answer(If(Environment.GetEnvironmentVariable("PM_ANSWERS"), "No").Split(","c))
+        Dialog = Sub(d)
+                     Console.WriteLine("DIALOG=" & d.GetType().Name)
+                     d.Close()
+                 End Sub
+        Dim f = Main
+        f.Show()
+        Application.DoEvents()
+        Dim closed As Boolean = f.IsDisposed
+        Console.WriteLine("TAB=" & f.TabControl1.SelectedIndex & "|TITLE=" & If(closed, "", f.TabControl1.SelectedTab.Text) & "|FOLDER=" & f.Button1.Text & "|PAGES=" & If(f.Viewer Is Nothing, -1, f.Viewer.GetNumPages()) & "|CLOSED=" & closed)
         For Each m In Messages
             Console.WriteLine("MSG=" & m.Replace(vbCr, " ").Replace(vbLf, " "))
         Next
         Return 0
+    End Function
+
+    ''' <summary>Runs this test program in PM_CHILD mode with the program's arguments and environment pairs; returns its output.</summary>
+    Public Function RunChild(arguments As String, ParamArray env As String()) As String
+        Dim psi As New System.Diagnostics.ProcessStartInfo("mono", ControlChars.Quote & GetType(Harness).Assembly.Location & ControlChars.Quote & " " & arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        psi.EnvironmentVariables("PM_CHILD") = "1"
+        For i As Integer = 0 To env.Length - 2 Step 2
+            psi.EnvironmentVariables(env(i)) = env(i + 1)
+        Next
+        Using p = System.Diagnostics.Process.Start(psi)
+            Dim output As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return output
+        End Using
     End Function
 End Module
