@@ -379,9 +379,9 @@ Partial Public Class Form1
                 strCMDLineTemp = Mid(strCMDLine, strCMDLine.IndexOf("/s") + 4)
                 strCMDLineTemp = Mid(strCMDLineTemp, 1, strCMDLineTemp.IndexOf(")"))
                 strCMDLineTemp = Trim(strCMDLineTemp)
-                ' CDbl parses with the current culture, so the dot is replaced by a comma first.
-                ' "/s(62.5)" becomes 62,5 and then 0.625. Without /s the scale is 1.
-                dblZoomF = CDbl(Replace(strCMDLineTemp, ".", ",")) / 100
+                ' CDbl parses with the current culture, so the dot is replaced by its decimal
+                ' separator first. "/s(62.5)" becomes 62.5 and then 0.625. Without /s the scale is 1.
+                dblZoomF = CDbl(Replace(strCMDLineTemp, ".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)) / 100
                 If dblZoomF <= 0 Then GoTo CMDLineError
             Else
                 dblZoomF = 1
@@ -393,7 +393,7 @@ Partial Public Class Form1
                 strCMDLineTemp = Mid(strCMDLine, strCMDLine.IndexOf("/r") + 4)
                 strCMDLineTemp = Mid(strCMDLineTemp, 1, strCMDLineTemp.IndexOf(")"))
                 strCMDLineTemp = Trim(strCMDLineTemp)
-                dblRotation = CDbl(Replace(strCMDLineTemp, ".", ","))
+                dblRotation = CDbl(Replace(strCMDLineTemp, ".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
                 ' Any value from 0 to 270 inclusive is accepted, not only multiples of 90. The
                 ' default is 0.
                 If dblRotation < 0 Or dblRotation > 270 Then GoTo CMDLineError

@@ -90,7 +90,7 @@ Partial Public Class Form1
             For i As Integer = 1 To Viewer.GetNumPages
                 ToolStripComboBox1.Items.Add(My.Resources.strPAGE & " " & i & "/" & Viewer.GetNumPages)
             Next
-            ToolStripComboBox1.SelectedIndex = 0
+            ToolStripComboBox1.SelectedIndex = Viewer.CurrentPage
             ToolStripSeparator20.Visible = True
             Page1ToolStripMenuItem.Visible = True
             Page2ToolStripMenuItem.Visible = True

@@ -1,10 +1,12 @@
 ' Stand-in for the Windows shell behind Process.Start, compiled into the program (it shadows
 ' System.Diagnostics.Process there). Mono 6.8 on this machine does not hand documents, folders, web
 ' pages and mail links to the desktop's opener as it should (it fails with "Cannot find the
-' specified file"), so a single target goes to xdg-open. A program is started as before; a file
-' named as its argument is handed on with backslashes, as the program's command line expects.
+' specified file"), so a single target goes to xdg-open, a path with the system's slashes. A
+' program is started as before; a file named as its argument is handed on with backslashes, as the
+' program's command line expects.
 Public Class Process
     Public Shared Function Start(ByVal fileName As String) As System.Diagnostics.Process
+        If System.IO.File.Exists(fileName) OrElse System.IO.Directory.Exists(fileName) Then fileName = fileName.Replace("\", "/")
         Return System.Diagnostics.Process.Start("xdg-open", ControlChars.Quote & fileName & ControlChars.Quote)
     End Function
 

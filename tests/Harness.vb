@@ -97,6 +97,7 @@ Public Module Harness
     ''' closed) and what the job left is printed for the parent test to read.
     ''' </summary>
     Public Function Child() As Integer
+        If Environment.GetEnvironmentVariable("PM_CHILD_LOG") <> "" Then Console.SetOut(New StreamWriter(Environment.GetEnvironmentVariable("PM_CHILD_LOG")) With {.AutoFlush = True})
         Reset()
         Answer(If(Environment.GetEnvironmentVariable("PM_ANSWERS"), "No").Split(","c))
         Dialog = Sub(d)
