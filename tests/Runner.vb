@@ -14,6 +14,11 @@ Public Module Runner
             For Each m In t.GetMethods().Where(Function(x) x.IsDefined(GetType(FactAttribute), False)).OrderBy(Function(x) x.MetadataToken)
                 Dim name As String = t.Name & "." & m.Name
                 If filter <> "" AndAlso Not name.Contains(filter) Then Continue For
+                ' A test that hangs (a dialog nobody answers) ends the run instead of blocking it.
+                Dim watchdog As New Threading.Timer(Sub()
+                                                        Console.WriteLine("FAIL " & name & ": timed out")
+                                                        Environment.Exit(1)
+                                                    End Sub, Nothing, 180000, Threading.Timeout.Infinite)
                 Try
                     Harness.Reset()
                     m.Invoke(Activator.CreateInstance(t), Nothing)
@@ -23,6 +28,7 @@ Public Module Runner
                     failed += 1
                     Console.WriteLine("FAIL " & name & ": " & ex.InnerException.ToString())
                 End Try
+                watchdog.Dispose()
             Next
         Next
         Harness.Reset()
