@@ -128,7 +128,7 @@ Restart:
         End If
 
         If MenuItem Is ExitToolStripMenuItem Then 'Beenden
-            Application.Exit()
+            Me.Close()
         End If
 
         If MenuItem Is OptionsToolStripMenuItem Then 'Optionen

@@ -50,6 +50,10 @@ Public Module Harness
     End Sub
 
     Private Sub Clicker_Tick(sender As Object, e As EventArgs) Handles Clicker.Tick
+        ' Mono leaves a message box owned by a dialog undisposed; its finalizer can crash the run.
+        For Each answeredBox In Answered.Where(Function(x) Not x.Visible AndAlso Not x.IsDisposed).ToList()
+            answeredBox.Dispose()
+        Next
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             If Answered.Contains(f) Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
