@@ -60,10 +60,7 @@ Public Class CommandLineTests
     <Fact> Public Sub OpenInNewWindowStartsASecondInstanceWithTheFile()
         Dim f = Start()
         Dim d = FolderListTests.PlotFolder()
-        f.TabControl2.SelectedIndex = 0
-        f.Button1.Text = d
-        f.RefreshFileListToolStripMenuItem.PerformClick()
-        f.ListView1.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "a.plt").Selected = True
+        SelectRow(f, d, "a.plt")
         For Each click As Action In {Sub() f.Button8.PerformClick(), Sub() f.OpenFileInNewWindowToolStripMenuItem.PerformClick()}
             Dim log = Path.Combine(NewFolder(), "child.log")
             Environment.SetEnvironmentVariable("PM_CHILD", "1")

@@ -91,8 +91,43 @@ Public Module Harness
         Return target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)
     End Function
 
+    ''' <summary>A field of the object's class or of a base class (also Mono's private dialog parts).</summary>
     Public Function Field(target As Object, name As String) As Object
-        Return target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(target)
+        Dim t As Type = target.GetType()
+        While t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance) Is Nothing
+            t = t.BaseType
+        End While
+        Return t.GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(target)
+    End Function
+
+    ''' <summary>Answers Mono's file dialog with the given path.</summary>
+    Public Sub PickFile(dlg As FileDialog, fileName As String)
+        CType(Field(dlg, "fileNameComboBox"), ComboBox).Text = fileName
+        CType(Field(dlg, "openSaveButton"), Button).PerformClick()
+    End Sub
+
+    ''' <summary>The data files of the CUPS jobs in the spool.</summary>
+    Public Function Spool() As String()
+        Return Directory.GetFiles("/var/spool/cups", "d*-001")
+    End Function
+
+    ''' <summary>Shows the folder in the list, as choosing it does (when another one is shown).</summary>
+    Public Function ListFolder(f As norvoRia.Form1, dir As String) As norvoRia.Form1
+        If f.Button1.Text <> dir Then
+            f.Button1.Text = dir
+            f.RefreshFileListToolStripMenuItem.PerformClick()
+        End If
+        Return f
+    End Function
+
+    ''' <summary>Lists the folder and selects only the file's row on the preview tab, whose Button2 opens it in a plot viewer.</summary>
+    Public Function SelectRow(f As norvoRia.Form1, dir As String, name As String) As norvoRia.Form1
+        f.TabControl2.SelectedTab = f.TabPage3
+        ListFolder(f, dir)
+        For Each i As ListViewItem In f.ListView1.Items
+            i.Selected = (i.Text = name)
+        Next
+        Return f
     End Function
 
     ''' <summary>

@@ -28,12 +28,6 @@ Public Class ListTests
         Return String.Join(",", x.OrderBy(Function(y) y))
     End Function
 
-    Private Shared Function Folder(f As norvoRia.Form1, dir As String) As norvoRia.Form1
-        f.Button1.Text = dir
-        f.RefreshFileListToolStripMenuItem.PerformClick()
-        Return f
-    End Function
-
     <Fact> Public Sub ColumnClickSortsEachColumnNumericallyAndAlternates()
         Dim d As String = NewFolder()
         For Each s In {"k.plt|300|2002", "m.plt|5|2003", "n.plt|40|2001"}
@@ -41,7 +35,7 @@ Public Class ListTests
             File.WriteAllText(Path.Combine(d, p(0)), New String("x"c, CInt(p(1))))
             File.SetLastWriteTime(Path.Combine(d, p(0)), New Date(CInt(p(2)), 1, 1))
         Next
-        Dim f = Folder(Start(), d)
+        Dim f = ListFolder(Start(), d)
         Row(f, "k.plt").SubItems(3).Text = "10"
         Row(f, "m.plt").SubItems(3).Text = "9"
         Dim click = Function(c As Integer)
@@ -57,7 +51,7 @@ Public Class ListTests
     End Sub
 
     <Fact> Public Sub OpenExplorerHandsFolderToFileManager()
-        Dim f = Folder(Start(), NewFolder())
+        Dim f = ListFolder(Start(), NewFolder())
         f.OpenExplorerToolStripMenuItem.PerformClick()
         Dim log As String = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
         Dim t As Date = Now.AddSeconds(10)
@@ -68,7 +62,7 @@ Public Class ListTests
     End Sub
 
     <Fact> Public Sub SelectingRowLoadsPreviewAndPagesWrap()
-        Dim f = Folder(Start(), FolderListTests.PlotFolder())
+        Dim f = ListFolder(Start(), FolderListTests.PlotFolder())
         Row(f, "a.plt").Selected = True
         Dim info = Function() String.Join("|", f.Label3.Text, f.Label5.Text, f.Label7.Text, f.Label9.Text, f.Label1.Text)
         Assert.Equal("a.plt|420 x 297 mm|100 x 50 mm|Landscape|Page 1/2", info())
@@ -168,7 +162,7 @@ Public Class ListTests
     End Sub
 
     <Fact> Public Sub CopiesSetPerRowForAllAndByCheckBoxes()
-        Dim f = Folder(Start(), FolderListTests.PlotFolder())
+        Dim f = ListFolder(Start(), FolderListTests.PlotFolder())
         f.TabControl2.SelectedIndex = 1
         Row(f, "a.plt").Selected = True
         f.NumericUpDown2.Value = 3
@@ -196,7 +190,7 @@ Public Class ListTests
     End Sub
 
     <Fact> Public Sub CheckBoxesAndArrowKeysSetCopiesWithinLimits()
-        Dim f = Folder(Start(), FolderListTests.PlotFolder())
+        Dim f = ListFolder(Start(), FolderListTests.PlotFolder())
         Dim key = Sub(k As Keys) CallPrivate(f, "ListView1_KeyDown", f.ListView1, New KeyEventArgs(k))
         key(Keys.Right)
         Assert.Equal("0,0,0", Copies(f))

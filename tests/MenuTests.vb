@@ -26,7 +26,7 @@ Public Class MenuTests
             File.WriteAllText(Path.Combine(src, "p1.plt"), "IN;SP1;PU0,0;PD" & id & ",0;")
             File.WriteAllText(Path.Combine(src, "p2.plt"), "IN;SP2;PU0,0;PD0," & id & ";")
             File.WriteAllText(Path.Combine(src, "note.txt"), "just a note " & id)
-            Dim spool = Function() Directory.GetFiles("/var/spool/cups", "d*-001").Select(Function(x) File.ReadAllText(x)).ToList()
+            Dim spool = Function() Harness.Spool().Select(Function(x) File.ReadAllText(x)).ToList()
             Dim before = spool()
             Dim state As String = Nothing, listed As String() = Nothing, afterStop As Integer
             Dim wait = Sub(fw As norvoRia.FormFolderWatch, n As Integer, seconds As Integer)
@@ -39,7 +39,7 @@ Public Class MenuTests
             OptionsTests.WithDialog(Sub(d)
                                         Dim fw = CType(d, norvoRia.FormFolderWatch)
                                         fw.FolderBrowserDialog1.SelectedPath = watched
-                                        OptionsTests.Inner(Sub(x) OptionsTests.Part(Of Button)(fw.FolderBrowserDialog1, "okButton").PerformClick())
+                                        OptionsTests.Inner(Sub(x) CType(Field(fw.FolderBrowserDialog1, "okButton"), Button).PerformClick())
                                         fw.Button1.PerformClick()
                                         fw.Button2.PerformClick()
                                         state = String.Join("|", f.Visible, fw.Label1.Text = watched, fw.Button2.Text)

@@ -12,15 +12,6 @@ Public Class OptionsTests
                End Sub
     End Function
 
-    ''' <summary>A private field of a dialog's class or of its base classes (Mono's dialog parts).</summary>
-    Friend Shared Function Part(Of T)(o As Object, name As String) As T
-        Dim ty As Type = o.GetType()
-        While ty.GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) Is Nothing
-            ty = ty.BaseType
-        End While
-        Return CType(ty.GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(o), T)
-    End Function
-
     Private Shared Failure As Exception
 
     ''' <summary>
@@ -63,25 +54,6 @@ Public Class OptionsTests
         Dialog = handler
     End Sub
 
-    ''' <summary>Answers Mono's file dialog with the given path.</summary>
-    Friend Shared Sub PickFile(dlg As FileDialog, fileName As String)
-        Part(Of ComboBox)(dlg, "fileNameComboBox").Text = fileName
-        Part(Of Button)(dlg, "openSaveButton").PerformClick()
-    End Sub
-
-    ''' <summary>Lists the folder and selects the row of the file; shows the preview tab, whose Button2 opens it in a plot viewer.</summary>
-    Private Shared Function Pick(f As norvoRia.Form1, dir As String, name As String) As norvoRia.Form1
-        f.TabControl2.SelectedTab = f.TabPage3
-        If f.Button1.Text <> dir Then
-            f.Button1.Text = dir
-            f.RefreshFileListToolStripMenuItem.PerformClick()
-        End If
-        For Each i As ListViewItem In f.ListView1.Items
-            i.Selected = (i.Text = name)
-        Next
-        Return f
-    End Function
-
     <Fact> Public Sub OkStoresEveryTabAndMainWindowFollowsCancelKeeps()
         Dim restore = KeepSettings()
         Try
@@ -112,9 +84,9 @@ Public Class OptionsTests
             Assert.Equal(Drawing.Color.FromArgb(243, 244, 248), CType(f.MenuStrip1.Renderer, ToolStripProfessionalRenderer).ColorTable.MenuStripGradientBegin)
             Assert.False(f.AxScviewer21.ShowScrollBars Or f.AxScviewer22.ShowScrollBars Or f.AxScviewer23.ShowScrollBars)
             ' b.plt is portrait: auto-rotation by 270 degrees.
-            Pick(f, dir, "b.plt").Button2.PerformClick()
+            SelectRow(f, dir, "b.plt").Button2.PerformClick()
             Assert.Equal(270, f.Viewer.Rotation)
-            Pick(f, dir, "a.plt")
+            SelectRow(f, dir, "a.plt")
             Assert.Equal("16.54 x 11.69 in|3.94 x 1.97 in", f.Label5.Text & "|" & f.Label7.Text)
             ' Export options and print options open the dialog on the plot viewer tab; Cancel keeps the settings.
             Dim tabs As New List(Of Integer)
@@ -140,7 +112,7 @@ Public Class OptionsTests
         Dim restore = KeepSettings()
         Try
             S.PensInCurrentDrawing = True
-            Dim f = Pick(Start(), FolderListTests.PlotFolder(), "a.plt")
+            Dim f = SelectRow(Start(), FolderListTests.PlotFolder(), "a.plt")
             f.Button2.PerformClick()
             Dim file As String = Path.Combine(NewFolder(), "pens.xml")
             Dim created As String = Nothing, createdOk As Boolean
@@ -160,7 +132,7 @@ Public Class OptionsTests
                                      st.CheckBox2.Checked = False
                                      Inner(Sub(c)
                                                st.ColorDialog1.Color = Drawing.Color.Red
-                                               Part(Of Button)(st.ColorDialog1, "okButton").PerformClick()
+                                               CType(Field(st.ColorDialog1, "okButton"), Button).PerformClick()
                                            End Sub)
                                      st.Button5.PerformClick()
                                      st.Button1.PerformClick()

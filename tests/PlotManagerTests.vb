@@ -5,8 +5,7 @@ Public Class PlotManagerTests
         f = Start()
         f.TabControl2.SelectedIndex = tab
         Dim d = FolderListTests.PlotFolder()
-        f.Button1.Text = d
-        f.RefreshFileListToolStripMenuItem.PerformClick()
+        ListFolder(f, d)
         f.ComboBox1.SelectedItem = "Plotter"
         Return d
     End Function
@@ -21,10 +20,6 @@ Public Class PlotManagerTests
         Row(f, name).Selected = True
         f.NumericUpDown2.Value = n
     End Sub
-
-    Private Shared Function Spool() As String()
-        Return Directory.GetFiles("/var/spool/cups", "d*-001")
-    End Function
 
     Friend Shared Function WaitFor(check As Func(Of Boolean)) As Boolean
         For i As Integer = 1 To 100

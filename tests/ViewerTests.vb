@@ -11,15 +11,7 @@ Public Class ViewerTests
     ''' <summary>Opens a list row of the folder in the viewer the radio button picks, as a user does.</summary>
     Private Shared Sub OpenIn(f As norvoRia.Form1, dir As String, name As String, radio As RadioButton)
         f.TabControl1.SelectedIndex = 0
-        f.TabControl2.SelectedIndex = 0
-        If f.Button1.Text <> dir Then
-            f.Button1.Text = dir
-            f.RefreshFileListToolStripMenuItem.PerformClick()
-        End If
-        For Each i As ListViewItem In f.ListView1.Items
-            i.Selected = False
-        Next
-        f.ListView1.Items.Cast(Of ListViewItem).First(Function(i) i.Text = name).Selected = True
+        SelectRow(f, dir, name)
         radio.Checked = True
         f.Button2.PerformClick()
     End Sub
@@ -27,14 +19,12 @@ Public Class ViewerTests
     ''' <summary>The next file dialog gets this name typed (and file type picked) and its Open/Save button clicked; Nothing cancels.</summary>
     Private Shared Sub Pick(file As String, Optional filterIndex As Integer = 0, Optional suggested As List(Of String) = Nothing)
         Dialog = Sub(d)
-                     Dim fd = d.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(d)
-                     Dim part = Function(n As String) GetType(FileDialog).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(fd)
-                     Dim name = CType(part("fileNameComboBox"), ComboBox)
+                     Dim fd = CType(Field(d, "owner"), FileDialog)
+                     Dim name = CType(Field(fd, "fileNameComboBox"), ComboBox)
                      If suggested IsNot Nothing Then suggested.Add(name.Text)
                      If file Is Nothing Then d.DialogResult = DialogResult.Cancel : Return
-                     If filterIndex > 0 Then CType(part("fileTypeComboBox"), ComboBox).SelectedIndex = filterIndex - 1
-                     name.Text = file
-                     CType(part("openSaveButton"), Button).PerformClick()
+                     If filterIndex > 0 Then CType(Field(fd, "fileTypeComboBox"), ComboBox).SelectedIndex = filterIndex - 1
+                     PickFile(fd, file)
                  End Sub
     End Sub
 
@@ -51,10 +41,6 @@ Public Class ViewerTests
     Private Shared Sub ClickAt(f As norvoRia.Form1, x As Integer, y As Integer)
         CallPrivate(f.Viewer, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
     End Sub
-
-    Private Shared Function Spool() As String()
-        Return Directory.GetFiles("/var/spool/cups", "d*-001")
-    End Function
 
     ''' <summary>The one CUPS job (its bytes as text) that appeared since before.</summary>
     Private Shared Function NewJob(before As String()) As String
