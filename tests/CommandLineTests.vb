@@ -11,7 +11,7 @@ Public Class CommandLineTests
     End Function
 
     <Fact> Public Sub ConvertsToEachFormatWithTheSwitches()
-        Dim d = FolderListTests.PlotFolder()
+        Dim d = PlotFolder()
         Dim output = Run(Path.Combine(d, "a.plt"), "/e(pdf, pdfa-1b,png) /s(62.5) /r(90) /b(8) /d(150) /g /f /n")
         Assert.Contains("CLOSED=True", output)
         Assert.DoesNotContain(norvoRia.My.Resources.strPLOTCONVERTER, output)
@@ -24,7 +24,7 @@ Public Class CommandLineTests
     End Sub
 
     <Fact> Public Sub ExistingOutputIsKeptOrOverwrittenAsAnsweredOrWithO()
-        Dim d = FolderListTests.PlotFolder()
+        Dim d = PlotFolder()
         Dim pdf = Path.Combine(d, "a.pdf")
         File.WriteAllText(pdf, "old")
         Dim output = Run(Path.Combine(d, "a.plt"), "/e(pdf) /n", "PM_ANSWERS", "No,No")
@@ -40,7 +40,7 @@ Public Class CommandLineTests
     End Sub
 
     <Fact> Public Sub CommandLineErrorsConvertNothing()
-        Dim d = FolderListTests.PlotFolder()
+        Dim d = PlotFolder()
         For Each switches In {"/e(pdf,doc)", "/e(pdf) /s(0)", "/e(pdf) /r(300)", "/e(pdf) /b(16)", "/e(pdf) /d(100)", "/s(50)", "/e(pdf) /p(" & d.Replace("/", "\") & "\none.xml)"}
             Dim output = Run(Path.Combine(d, "a.plt"), switches)
             Assert.Contains("MSG=" & norvoRia.My.Resources.strCOMMANDLINEERROR & "!", output)
@@ -50,7 +50,7 @@ Public Class CommandLineTests
     End Sub
 
     <Fact> Public Sub OpensTheFileInPlotViewer1()
-        Dim d = FolderListTests.PlotFolder()
+        Dim d = PlotFolder()
         Dim output = Run(Path.Combine(d, "a.plt"), "")
         Assert.Contains("TAB=1|TITLE=" & norvoRia.My.Resources.strPLOTVIEWER & " 1: a.plt|FOLDER=" & d & "|PAGES=2|CLOSED=False", output)
         Assert.Contains("MSG=" & norvoRia.My.Resources.strFILENOTFOUND & ": '" & d.Replace("/", "\") & "\none.plt'!", Run(Path.Combine(d, "none.plt"), ""))
@@ -59,7 +59,7 @@ Public Class CommandLineTests
 
     <Fact> Public Sub OpenInNewWindowStartsASecondInstanceWithTheFile()
         Dim f = Start()
-        Dim d = FolderListTests.PlotFolder()
+        Dim d = PlotFolder()
         SelectRow(f, d, "a.plt")
         For Each click As Action In {Sub() f.Button8.PerformClick(), Sub() f.OpenFileInNewWindowToolStripMenuItem.PerformClick()}
             Dim log = Path.Combine(NewFolder(), "child.log")
@@ -68,7 +68,7 @@ Public Class CommandLineTests
             click()
             Environment.SetEnvironmentVariable("PM_CHILD", Nothing)
             Environment.SetEnvironmentVariable("PM_CHILD_LOG", Nothing)
-            Assert.True(PlotManagerTests.WaitFor(Function() File.Exists(log) AndAlso File.ReadAllText(log).Contains("MSG=")))
+            Assert.True(WaitFor(Function() File.Exists(log) AndAlso File.ReadAllText(log).Contains("MSG=")))
             Assert.StartsWith("TAB=1|TITLE=" & norvoRia.My.Resources.strPLOTVIEWER & " 1: a.plt|FOLDER=" & d & "|PAGES=2", File.ReadAllText(log))
         Next
     End Sub

@@ -86,6 +86,84 @@ Public Module Harness
         Return d
     End Function
 
+    ''' <summary>a.plt (2 pages, pens 1 and 2, PS 420 x 297 mm), b.plt (portrait, no PS), c.plt (text) and d.txt.</summary>
+    Public Function PlotFolder() As String
+        Dim d As String = NewFolder()
+        File.WriteAllText(Path.Combine(d, "a.plt"), "IN;PS16800,11880;SP1;PU0,0;PD4000,0,4000,2000,0,2000,0,0;SP2;PU1000,1000;PD3000,1000;PG;SP1;PU0,0;PD2000,0,2000,8000;")
+        File.WriteAllText(Path.Combine(d, "b.plt"), "IN;SP1;PU0,0;PD0,4000,2000,4000;")
+        File.WriteAllText(Path.Combine(d, "c.plt"), "just some text")
+        File.WriteAllText(Path.Combine(d, "d.txt"), "IN;SP1;PD100,100;")
+        Return d
+    End Function
+
+    ''' <summary>Keeps every setting; the returned action puts them back.</summary>
+    Public Function KeepSettings() As Action
+        Dim saved = norvoRia.My.MySettings.Default.Properties.Cast(Of Configuration.SettingsProperty).ToDictionary(Function(p) p.Name, Function(p) norvoRia.My.MySettings.Default(p.Name))
+        Return Sub()
+                   For Each kv In saved
+                       norvoRia.My.MySettings.Default(kv.Key) = kv.Value
+                   Next
+               End Sub
+    End Function
+
+    Private Failure As Exception
+
+    ''' <summary>
+    ''' Runs a user action (click) whose modal form the handler works, like Dialog; when the
+    ''' handler fails, the open dialogs are cancelled and the test fails instead of waiting on them.
+    ''' </summary>
+    Public Sub WithDialog(handler As Action(Of Form), click As Action)
+        Failure = Nothing
+        Dialog = Guard(handler)
+        click()
+        If Failure IsNot Nothing Then Throw New Exception("Dialog action failed", Failure)
+    End Sub
+
+    Private Function Guard(act As Action(Of Form)) As Action(Of Form)
+        Return Sub(x)
+                   Try
+                       act(x)
+                       ' Mono leaves the message boxes a dialog owned undisposed; their finalizers would lay
+                       ' the dialog out at process exit and crash it.
+                       For Each o In x.OwnedForms
+                           o.Dispose()
+                       Next
+                   Catch ex As Exception
+                       If Failure Is Nothing Then Failure = ex
+                       For Each m In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal AndAlso o.GetType().Name <> "MessageBoxForm").Reverse().ToList()
+                           m.DialogResult = DialogResult.Cancel
+                       Next
+                   End Try
+               End Sub
+    End Function
+
+    ''' <summary>Inside a WithDialog handler: handles the next modal form opened over the current one.</summary>
+    Public Sub Inner(act As Action(Of Form))
+        Dim top = Function() Application.OpenForms.Cast(Of Form).LastOrDefault(Function(o) o.Modal AndAlso o.GetType().Name <> "MessageBoxForm")
+        Dim outer As Form = top()
+        Dim handler As Action(Of Form) = Nothing
+        handler = Sub(x)
+                      If top() Is outer Then Dialog = handler Else Guard(act)(top())
+                  End Sub
+        Dialog = handler
+    End Sub
+
+    ''' <summary>Waits (10 s at most) until the check holds; returns whether it did.</summary>
+    Public Function WaitFor(check As Func(Of Boolean)) As Boolean
+        For i As Integer = 1 To 100
+            If check() Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
+    ''' <summary>What the desktop opener (stubs/bin/xdg-open) was asked for, once it holds the text (10 s at most).</summary>
+    Public Function Opened(text As String) As String
+        Dim log As String = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
+        WaitFor(Function() File.Exists(log) AndAlso File.ReadAllText(log).Contains(text))
+        Return If(File.Exists(log), File.ReadAllText(log), "")
+    End Function
+
     ''' <summary>Calls a Private member of Form1 (a handler or routine a user action starts).</summary>
     Public Function CallPrivate(target As Object, name As String, ParamArray args As Object()) As Object
         Return target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)

@@ -53,16 +53,11 @@ Public Class ListTests
     <Fact> Public Sub OpenExplorerHandsFolderToFileManager()
         Dim f = ListFolder(Start(), NewFolder())
         f.OpenExplorerToolStripMenuItem.PerformClick()
-        Dim log As String = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
-        Dim t As Date = Now.AddSeconds(10)
-        While Now < t AndAlso Not (File.Exists(log) AndAlso File.ReadAllLines(log).Contains(f.Button1.Text))
-            Threading.Thread.Sleep(100)
-        End While
-        Assert.Contains(f.Button1.Text, File.ReadAllLines(log))
+        Assert.Contains(f.Button1.Text, Opened(f.Button1.Text).Split(ControlChars.Lf))
     End Sub
 
     <Fact> Public Sub SelectingRowLoadsPreviewAndPagesWrap()
-        Dim f = ListFolder(Start(), FolderListTests.PlotFolder())
+        Dim f = ListFolder(Start(), PlotFolder())
         Row(f, "a.plt").Selected = True
         Dim info = Function() String.Join("|", f.Label3.Text, f.Label5.Text, f.Label7.Text, f.Label9.Text, f.Label1.Text)
         Assert.Equal("a.plt|420 x 297 mm|100 x 50 mm|Landscape|Page 1/2", info())
@@ -84,7 +79,7 @@ Public Class ListTests
     End Sub
 
     <Fact> Public Sub FavouritesAddOpenRemoveAndDeleteAll()
-        Dim a As String = FolderListTests.PlotFolder(), b As String = FolderListTests.PlotFolder()
+        Dim a As String = PlotFolder(), b As String = PlotFolder()
         Dim f = Start()
         Dim saved = Function() If(File.Exists(SaveFile("favorites.xml")), String.Join(",", Xml.Linq.XDocument.Load(SaveFile("favorites.xml")).Descendants("Folder").Select(Function(x) x.Value)), "none")
         For Each d In {a, b}
@@ -132,7 +127,7 @@ Public Class ListTests
     End Sub
 
     <Fact> Public Sub DragAndDropListSavedReadAndTrimmed()
-        Dim d As String = FolderListTests.PlotFolder()
+        Dim d As String = PlotFolder()
         Dim f = Start()
         Try
             f.RadioButton15.Checked = True
@@ -162,7 +157,7 @@ Public Class ListTests
     End Sub
 
     <Fact> Public Sub CopiesSetPerRowForAllAndByCheckBoxes()
-        Dim f = ListFolder(Start(), FolderListTests.PlotFolder())
+        Dim f = ListFolder(Start(), PlotFolder())
         f.TabControl2.SelectedIndex = 1
         Row(f, "a.plt").Selected = True
         f.NumericUpDown2.Value = 3
@@ -190,7 +185,7 @@ Public Class ListTests
     End Sub
 
     <Fact> Public Sub CheckBoxesAndArrowKeysSetCopiesWithinLimits()
-        Dim f = ListFolder(Start(), FolderListTests.PlotFolder())
+        Dim f = ListFolder(Start(), PlotFolder())
         Dim key = Sub(k As Keys) CallPrivate(f, "ListView1_KeyDown", f.ListView1, New KeyEventArgs(k))
         key(Keys.Right)
         Assert.Equal("0,0,0", Copies(f))

@@ -2,22 +2,12 @@
 Public Class MenuTests
     Private Shared ReadOnly S As norvoRia.My.MySettings = norvoRia.My.MySettings.Default
 
-    ''' <summary>Waits (at most 10 s) until the shell stand-in's log holds the text; returns the log.</summary>
-    Private Shared Function Opened(text As String) As String
-        Dim log As String = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
-        Dim t As Date = Now.AddSeconds(10)
-        While Not (File.Exists(log) AndAlso File.ReadAllText(log).Contains(text)) AndAlso Now < t
-            Threading.Thread.Sleep(100)
-        End While
-        Return If(File.Exists(log), File.ReadAllText(log), "")
-    End Function
-
     Private Shared Function SaveFile(name As String) As String
         Return Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "evdeRen PlotManager", name)
     End Function
 
     <Fact> Public Sub FolderWatchPrintsNewPlotFilesAndLeavesOthers()
-        Dim restore = OptionsTests.KeepSettings()
+        Dim restore = KeepSettings()
         Try
             S.PM_PrinterName = "Plotter"
             Dim f = Start()
@@ -36,10 +26,10 @@ Public Class MenuTests
                                Threading.Thread.Sleep(50)
                            End While
                        End Sub
-            OptionsTests.WithDialog(Sub(d)
+            WithDialog(Sub(d)
                                         Dim fw = CType(d, norvoRia.FormFolderWatch)
                                         fw.FolderBrowserDialog1.SelectedPath = watched
-                                        OptionsTests.Inner(Sub(x) CType(Field(fw.FolderBrowserDialog1, "okButton"), Button).PerformClick())
+                                        Inner(Sub(x) CType(Field(fw.FolderBrowserDialog1, "okButton"), Button).PerformClick())
                                         fw.Button1.PerformClick()
                                         fw.Button2.PerformClick()
                                         state = String.Join("|", f.Visible, fw.Label1.Text = watched, fw.Button2.Text)
@@ -74,7 +64,7 @@ Public Class MenuTests
     <Fact> Public Sub RegistrationAttemptsRefusedAndEvaluationGoesOn()
         Answer("Yes")
         Dim f = Harness.Main
-        OptionsTests.WithDialog(Sub(d)
+        WithDialog(Sub(d)
                                     Dim r = CType(d, norvoRia.FormRegistrieren)
                                     r.Button1.PerformClick()
                                     r.TextBox1.Text = "Erika Muster"
@@ -142,9 +132,9 @@ Public Class MenuTests
     End Sub
 
     <Fact> Public Sub ExitSavesFavouritesFileListTabsAndOptions()
-        Dim restore = OptionsTests.KeepSettings()
+        Dim restore = KeepSettings()
         Try
-            Dim d As String = FolderListTests.PlotFolder()
+            Dim d As String = PlotFolder()
             Dim f = Start()
             f.Button1.Text = d
             Answer("Yes")

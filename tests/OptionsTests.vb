@@ -2,62 +2,10 @@
 Public Class OptionsTests
     Private Shared ReadOnly S As norvoRia.My.MySettings = norvoRia.My.MySettings.Default
 
-    ''' <summary>Keeps every setting; the returned action puts them back.</summary>
-    Friend Shared Function KeepSettings() As Action
-        Dim saved = S.Properties.Cast(Of Configuration.SettingsProperty).ToDictionary(Function(p) p.Name, Function(p) S(p.Name))
-        Return Sub()
-                   For Each kv In saved
-                       S(kv.Key) = kv.Value
-                   Next
-               End Sub
-    End Function
-
-    Private Shared Failure As Exception
-
-    ''' <summary>
-    ''' Runs a user action (click) whose modal form the handler works, like Harness.Dialog; when the
-    ''' handler fails, the open dialogs are cancelled and the test fails instead of waiting on them.
-    ''' </summary>
-    Friend Shared Sub WithDialog(handler As Action(Of Form), click As Action)
-        Failure = Nothing
-        Dialog = Guard(handler)
-        click()
-        If Failure IsNot Nothing Then Throw New Exception("Dialog action failed", Failure)
-    End Sub
-
-    Private Shared Function Guard(act As Action(Of Form)) As Action(Of Form)
-        Return Sub(x)
-                   Try
-                       act(x)
-                       ' Mono leaves the message boxes a dialog owned undisposed; their finalizers would lay
-                       ' the dialog out at process exit and crash it.
-                       For Each o In x.OwnedForms
-                           o.Dispose()
-                       Next
-                   Catch ex As Exception
-                       If Failure Is Nothing Then Failure = ex
-                       For Each m In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal AndAlso o.GetType().Name <> "MessageBoxForm").Reverse().ToList()
-                           m.DialogResult = DialogResult.Cancel
-                       Next
-                   End Try
-               End Sub
-    End Function
-
-    ''' <summary>Inside a WithDialog handler: handles the next modal form opened over the current one.</summary>
-    Friend Shared Sub Inner(act As Action(Of Form))
-        Dim top = Function() Application.OpenForms.Cast(Of Form).LastOrDefault(Function(o) o.Modal AndAlso o.GetType().Name <> "MessageBoxForm")
-        Dim outer As Form = top()
-        Dim handler As Action(Of Form) = Nothing
-        handler = Sub(x)
-                      If top() Is outer Then Dialog = handler Else Guard(act)(top())
-                  End Sub
-        Dialog = handler
-    End Sub
-
     <Fact> Public Sub OkStoresEveryTabAndMainWindowFollowsCancelKeeps()
         Dim restore = KeepSettings()
         Try
-            Dim dir As String = FolderListTests.PlotFolder()
+            Dim dir As String = PlotFolder()
             Dim f = Start()
             WithDialog(Sub(d)
                            Dim o = CType(d, norvoRia.FormOptionen)
@@ -112,7 +60,7 @@ Public Class OptionsTests
         Dim restore = KeepSettings()
         Try
             S.PensInCurrentDrawing = True
-            Dim f = SelectRow(Start(), FolderListTests.PlotFolder(), "a.plt")
+            Dim f = SelectRow(Start(), PlotFolder(), "a.plt")
             f.Button2.PerformClick()
             Dim file As String = Path.Combine(NewFolder(), "pens.xml")
             Dim created As String = Nothing, createdOk As Boolean

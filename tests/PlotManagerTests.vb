@@ -4,7 +4,7 @@ Public Class PlotManagerTests
     Private Shared Function Open(ByRef f As norvoRia.Form1, tab As Integer) As String
         f = Start()
         f.TabControl2.SelectedIndex = tab
-        Dim d = FolderListTests.PlotFolder()
+        Dim d = PlotFolder()
         ListFolder(f, d)
         f.ComboBox1.SelectedItem = "Plotter"
         Return d
@@ -20,20 +20,6 @@ Public Class PlotManagerTests
         Row(f, name).Selected = True
         f.NumericUpDown2.Value = n
     End Sub
-
-    Friend Shared Function WaitFor(check As Func(Of Boolean)) As Boolean
-        For i As Integer = 1 To 100
-            If check() Then Return True
-            Threading.Thread.Sleep(100)
-        Next
-        Return False
-    End Function
-
-    ''' <summary>True once the desktop opener (stubs/bin/xdg-open) was asked for the path, with "\" or "/".</summary>
-    Private Shared Function Opened(target As String) As Boolean
-        Dim log As String = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
-        Return WaitFor(Function() File.Exists(log) AndAlso File.ReadAllText(log).Replace("\", "/").Contains(target))
-    End Function
 
     Private Shared Function Completed(title As String) As String
         Return title & ": " & norvoRia.My.Resources.strCOMPLETED & "!"
@@ -65,7 +51,7 @@ Public Class PlotManagerTests
         Assert.Contains("<td class=field_l>a.plt</td><td class=field_r><div align=right>2/2</div></td><td class=field_r>420 x 297</td><td class=field_r>50 x 200</td><td class=field_r>" & norvoRia.My.Resources.strPORTRAIT & "</td>", html)
         Assert.Contains("<td class=field_l>b.plt</td><td class=field_r><div align=right>1/1</div></td><td class=field_r><font color=""#FF0000"">" & norvoRia.My.Resources.strNOTDEFINED & "</font></td><td class=field_r>50 x 100</td>", html)
         Assert.Contains("<div align=right>0.04</div></td>" & vbLf & "<td class=head_r><div align=right>5</div></td><tr>", html)
-        Assert.True(Opened(record.FullName))
+        Assert.Contains(record.FullName, Opened(record.FullName))
     End Sub
 
     <Fact> Public Sub PrintModePrintsEveryPageThroughTheViewer()
@@ -135,7 +121,7 @@ Public Class PlotManagerTests
         Assert.False(Row(f, "a.plt").Checked)
         Assert.Equal("0", f.Label22.Text)
         Assert.Equal(Completed(norvoRia.My.Resources.strPLOTCONVERTER), LastMessage())
-        Assert.True(Opened(d & "/pdfa-1b"))
+        Assert.Contains(d & "/pdfa-1b", Opened(d & "/pdfa-1b"))
     End Sub
 
     <Fact> Public Sub ConverterAsksBeforeOverwritingAndReportsBadFiles()

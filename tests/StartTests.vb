@@ -9,7 +9,7 @@ Public Class StartTests
     End Sub
 
     <Fact> Public Sub CloseSavesAndNextStartRestoresWindowFolderAndFilter()
-        Dim d As String = FolderListTests.PlotFolder()
+        Dim d As String = PlotFolder()
         Try
             Dim f = Start()
             f.Location = New Drawing.Point(40, 30)

@@ -50,7 +50,7 @@ Public Class ViewerTests
     End Function
 
     <Fact> Public Sub ViewerOpensFilePagesCompareFileCoordinatesAndCloses()
-        Dim dir = FolderListTests.PlotFolder()
+        Dim dir = PlotFolder()
         File.Copy(Path.Combine(dir, "a.plt"), Path.Combine(dir, "e.plt"))
         Dim f = Begin()
         OpenIn(f, dir, "a.plt", f.RadioButton10)
@@ -92,7 +92,7 @@ Public Class ViewerTests
     End Sub
 
     <Fact> Public Sub ViewerKeepsItsPageOverTabSwitch()
-        Dim dir = FolderListTests.PlotFolder()
+        Dim dir = PlotFolder()
         Dim f = Begin()
         OpenIn(f, dir, "a.plt", f.RadioButton10)
         f.Page1ToolStripMenuItem.PerformClick()
@@ -105,7 +105,7 @@ Public Class ViewerTests
     <Fact> Public Sub ExportWritesChosenFormatWithExportOptions()
         Dim old = {S.PVE_Scale, S.PVE_ColorDepth, S.PVE_Resolution, S.Units, S.PV_FilterIndex}
         Try
-            Dim dir = FolderListTests.PlotFolder()
+            Dim dir = PlotFolder()
             Dim f = Begin()
             S.PVE_Scale = 150 : S.PVE_ColorDepth = 0 : S.PVE_Resolution = 3 : S.Units = 1
             OpenIn(f, dir, "a.plt", f.RadioButton9)
@@ -128,7 +128,7 @@ Public Class ViewerTests
         Dim old = {S.PVP_Scale, S.PVP_FitToPage, S.PVP_CenterOnPage}
         Try
             S.PVP_Scale = 50 : S.PVP_FitToPage = False : S.PVP_CenterOnPage = False
-            Dim dir = FolderListTests.PlotFolder()
+            Dim dir = PlotFolder()
             Dim f = Begin()
             f.TabControl1.SelectedIndex = 3
             Pick(Path.Combine(dir, "c.plt"))
@@ -160,7 +160,7 @@ Public Class ViewerTests
     End Sub
 
     <Fact> Public Sub EditCommandsSetViewerAndCheckMarksPerTab()
-        Dim dir = FolderListTests.PlotFolder()
+        Dim dir = PlotFolder()
         Dim f = Begin()
         OpenIn(f, dir, "b.plt", f.RadioButton9)
         OpenIn(f, dir, "a.plt", f.RadioButton10)
@@ -209,7 +209,7 @@ Public Class ViewerTests
 
     <Fact> Public Sub ZoomCommandsChangeTheView()
         Dim f = Begin()
-        OpenIn(f, FolderListTests.PlotFolder(), "a.plt", f.RadioButton11)
+        OpenIn(f, PlotFolder(), "a.plt", f.RadioButton11)
         Dim cx = f.Viewer.ClientSize.Width \ 2, cy = f.Viewer.ClientSize.Height \ 2
         Dim fit = XOf(At(f, cx + 100, cy))
         f.ToolStripButton33.PerformClick()
@@ -230,7 +230,7 @@ Public Class ViewerTests
     <Fact> Public Sub InformationShowsFileDetails()
         Dim old = S.Units
         Try
-            Dim dir = FolderListTests.PlotFolder()
+            Dim dir = PlotFolder()
             Dim f = Begin()
             OpenIn(f, dir, "b.plt", f.RadioButton9)
             f.ToolStripButton1.PerformClick()
@@ -252,7 +252,7 @@ Public Class ViewerTests
         Dim old = S.Units
         Try
             Dim f = Begin()
-            OpenIn(f, FolderListTests.PlotFolder(), "a.plt", f.RadioButton10)
+            OpenIn(f, PlotFolder(), "a.plt", f.RadioButton10)
             Dim cx = f.Viewer.ClientSize.Width \ 2, cy = f.Viewer.ClientSize.Height \ 2
             f.Zoom8ToolStripMenuItem.PerformClick()
             f.ToolStripButton9.PerformClick()
