@@ -300,8 +300,9 @@ Partial Public Class Form1
     'Plot-Converter (PDF etc.) im Kommandozeilenmodus funktionsfähig machen
     Private Sub CMDLine_Converter(ByVal strCMDLine As String)
 
-        ' Lowercasing makes the switches case-insensitive, and it also lowercases the file paths
-        ' taken from the line.
+        ' Lowercasing makes the switches case-insensitive; the file paths are read from the line
+        ' as given.
+        Dim strCMDLineGiven As String = strCMDLine
         strCMDLine = LCase(strCMDLine)
         ' Any runtime error from here on, such as a failed CDbl or CInt, jumps to the error
         ' message and closes the form.
@@ -320,7 +321,7 @@ Partial Public Class Form1
         ' it. For "c:\a.plt /e(pdf)", IndexOf is 9, so the length is 8 and the result is
         ' "c:\a.plt". With no "/", the length becomes -2 and Mid raises an error, which goes to
         ' CMDLineError.
-        Dim strCMDLineTemp As String = Mid(strCMDLine, 1, strCMDLine.IndexOf("/") - 1)
+        Dim strCMDLineTemp As String = Mid(strCMDLineGiven, 1, strCMDLine.IndexOf("/") - 1)
 
         'Anführungszeichen entfernen
         strCMDLineTemp = Replace(strCMDLineTemp, Chr(34), "")
@@ -435,7 +436,7 @@ Partial Public Class Form1
             ' already holds.
             If strCMDLine.IndexOf("/p") > -1 Then
                 strCMDLineTemp = Nothing
-                strCMDLineTemp = Mid(strCMDLine, strCMDLine.IndexOf("/p") + 4)
+                strCMDLineTemp = Mid(strCMDLineGiven, strCMDLine.IndexOf("/p") + 4)
                 strCMDLineTemp = Mid(strCMDLineTemp, 1, strCMDLineTemp.IndexOf(")"))
                 strCMDLineTemp = Replace(strCMDLineTemp, Chr(34), "")
                 strCMDLineTemp = Trim(strCMDLineTemp)

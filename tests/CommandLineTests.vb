@@ -11,12 +11,15 @@ Public Class CommandLineTests
     End Function
 
     <Fact> Public Sub ConvertsToEachFormatWithTheSwitches()
-        Dim d = PlotFolder()
-        Dim output = Run(Path.Combine(d, "a.plt"), "/e(pdf, pdfa-1b,png) /s(62.5) /r(90) /b(8) /d(150) /g /f /n")
+        ' Paths keep their case; switches may be written in capitals.
+        Dim d = Directory.CreateDirectory(Path.Combine(PlotFolder(), "Plots")).FullName
+        File.Copy(Path.Combine(d, "..", "a.plt"), Path.Combine(d, "a.plt"))
+        File.WriteAllText(Path.Combine(d, "Pens.xml"), "<iPM_PersonalPenSettings><Version>1</Version></iPM_PersonalPenSettings>")
+        Dim output = Run(Path.Combine(d, "a.plt"), "/E(pdf, pdfa-1b,png) /s(62.5) /r(90) /b(8) /d(150) /P(""" & Path.Combine(d, "Pens.xml").Replace("/", "\") & """) /G /f /n")
         Assert.Contains("CLOSED=True", output)
         Assert.DoesNotContain(norvoRia.My.Resources.strPLOTCONVERTER, output)
         Dim common = {"Scale: 0.625", "Color depth: 8", "Resolution: 150"}
-        Dim pages = {"Rotation: 90", "Color mode: grayscale", "Pen table: off", "Page 1: 2000 x 4000, 5 line segments", "Page 2: 8000 x 2000, 2 line segments"}
+        Dim pages = {"Rotation: 90", "Color mode: grayscale", "Pen table: on", "Page 1: 2000 x 4000, 5 line segments", "Page 2: 8000 x 2000, 2 line segments"}
         Assert.Equal({"Format: pdf"}.Concat(common).Concat({"PDF variant: PDF"}).Concat(pages), Lines(Path.Combine(d, "pdf", "a.pdf")))
         Assert.Equal({"Format: pdf"}.Concat(common).Concat({"PDF variant: PDF/A-1b"}).Concat(pages), Lines(Path.Combine(d, "pdfa-1b", "a.pdf")))
         Assert.Equal({"Format: png"}.Concat(common).Concat(pages), Lines(Path.Combine(d, "png", "a.png")))
