@@ -115,8 +115,9 @@ Public Class FormOptionen
     End Sub
 
     Private Sub FormOptionen_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' Cancel: a pen file chosen with Load or Create is given up again.
-        If bStored = False Then
+        ' Cancel: a pen file chosen with Load or Create is given up again. OK keeps it: under Mono
+        ' its DialogResult closes the dialog before Button1_Click stores the options.
+        If bStored = False And Me.DialogResult <> Windows.Forms.DialogResult.OK Then
             My.Settings.PersonalPenSettings = OldPPS
             My.Settings.PersonalPenSettingsCurrent = OldPPSCurrent
             Form1.PenSwitcher()
@@ -217,12 +218,14 @@ Public Class FormOptionen
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         ' Edit keeps what is set here, like OK, and hands over to FormStifte, whose Cancel opens
-        ' the options again (on this tab, from optTC).
+        ' the options again (on this tab, from optTC). FormStifte opens once this dialog is closed,
+        ' from the main window, so that the main window is enabled again after it.
         Call SaveOptions()
-        Me.Hide()
-        Dim FS As New FormStifte
-        FS.ShowDialog()
-        FS = Nothing
+        Me.Close()
+        Form1.BeginInvoke(New MethodInvoker(Sub()
+                                                Dim FS As New FormStifte
+                                                FS.ShowDialog()
+                                            End Sub))
     End Sub
 
 End Class

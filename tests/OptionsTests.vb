@@ -1,3 +1,5 @@
+Imports System.Reflection
+
 ''' <summary>Jobs 18 (options dialog) and 19 (personal pen settings: create, load, edit in FormStifte, applied to the viewers).</summary>
 Public Class OptionsTests
     Private Shared ReadOnly S As norvoRia.My.MySettings = norvoRia.My.MySettings.Default
@@ -72,6 +74,12 @@ Public Class OptionsTests
                            created = IO.File.ReadAllText(file)
                            createdOk = f.CheckPenSetFile()
                            o.CheckBox10.Checked = True
+                           o.Button1.PerformClick()
+                       End Sub, AddressOf f.OptionsToolStripMenuItem.PerformClick)
+            ' OK kept the created file; Edit closes the options and the pen dialog opens from the main window.
+            Assert.Equal("True " & file, S.PersonalPenSettings & " " & S.PersonalPenSettingsCurrent)
+            WithDialog(Sub(d)
+                           Dim o = CType(d, norvoRia.FormOptionen)
                            Inner(Sub(x)
                                      Dim st = CType(x, norvoRia.FormStifte)
                                      ' The list shows the pens of the loaded drawing (pens 1 and 2).
@@ -86,7 +94,12 @@ Public Class OptionsTests
                                      st.Button1.PerformClick()
                                  End Sub)
                            o.Button5.PerformClick()
-                       End Sub, AddressOf f.OptionsToolStripMenuItem.PerformClick)
+                       End Sub, Sub()
+                                    f.OptionsToolStripMenuItem.PerformClick()
+                                    Application.DoEvents()
+                                End Sub)
+            ' After the pen dialog the main window takes input again.
+            Assert.True(CBool(GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("IsEnabled", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {f.Handle})))
             Assert.True(createdOk)
             Dim doc = Xml.Linq.XDocument.Parse(created).Root
             Assert.Equal("iPM_PersonalPenSettings 1", doc.Name.LocalName & " " & doc.Element("Version").Value)
