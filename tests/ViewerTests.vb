@@ -42,6 +42,12 @@ Public Class ViewerTests
         CallPrivate(f.Viewer, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
     End Sub
 
+    Private Shared Sub Drag(f As norvoRia.Form1, x As Integer, y As Integer, toX As Integer, toY As Integer)
+        ClickAt(f, x, y)
+        CallPrivate(f.Viewer, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, toX, toY, 0))
+        CallPrivate(f.Viewer, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, toX, toY, 0))
+    End Sub
+
     ''' <summary>The one CUPS job (its bytes as text) that appeared since before.</summary>
     Private Shared Function NewJob(before As String()) As String
         Dim jobs = Spool().Except(before).ToArray()
@@ -221,10 +227,19 @@ Public Class ViewerTests
         Assert.Equal("X= 75, Y= 25", At(f, cx + 96, cy))
         f.Zoom5ToolStripMenuItem.PerformClick()
         Assert.Equal("X= 0, Y= 25", At(f, 0, cy))
+        ' Zoom window over the left half, dragged at the view's own shape: that half fills the view.
+        f.ToolStripButton32.PerformClick()
+        Drag(f, 0, cy \ 2, cx, cy + cy \ 2)
+        Assert.Equal({0, 50}, {XOf(At(f, 0, 0)), XOf(At(f, 2 * cx, 2 * cy))})
         f.Zoom6ToolStripMenuItem1.PerformClick()
         Assert.Equal("X= 50, Y= 50", At(f, cx, 0))
         f.ToolStripButton31.PerformClick()
         Assert.Equal(fit, XOf(At(f, cx + 100, cy)))
+        ' Pan: a drag 100 pixels to the right brings what was under the mouse along.
+        Dim centre = At(f, cx, cy)
+        f.Zoom9ToolStripMenuItem.PerformClick()
+        Drag(f, cx, cy, cx + 100, cy)
+        Assert.Equal(centre, At(f, cx + 100, cy))
     End Sub
 
     <Fact> Public Sub InformationShowsFileDetails()

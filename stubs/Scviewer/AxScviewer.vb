@@ -39,6 +39,8 @@ Namespace AxSCVIEWERLib
         Private _page As Integer
         Private _zoom As Single = 1          ' view scale relative to "fit the page"
         Private _center As PointF            ' view centre in plotter units
+        Private _mode As SCVIEWERLib.enumZoomType   ' Window or Pan: what a left-button drag does
+        Private _from, _to As Point          ' the drag's start (Pan: last point) and end, in pixels
         Private _penWidth(255) As Double     ' pen table: width in inches, Win32 colour, state (0 off)
         Private _penColor(255) As Integer
         Private _penState(255) As Integer
@@ -323,6 +325,7 @@ Namespace AxSCVIEWERLib
         Public Sub SetZoomType(zoomType As SCVIEWERLib.enumZoomType)
             Dim r As SizeF = RotatedSize(Page()), fit As Single = FitScale(ClientSize)
             Dim mid As PointF = If(Page() Is Nothing, PointF.Empty, New PointF(Page().Ext.X + Page().Ext.Width / 2, Page().Ext.Y + Page().Ext.Height / 2))
+            _mode = zoomType
             Select Case zoomType
                 Case SCVIEWERLib.enumZoomType.enumZoomNorm : _zoom = 1 : _center = mid
                 Case SCVIEWERLib.enumZoomType.enumZoomIn : _zoom *= 2
@@ -358,6 +361,7 @@ Namespace AxSCVIEWERLib
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
             Render(e.Graphics, ClientSize)
+            If _mode = SCVIEWERLib.enumZoomType.enumZoomWindow AndAlso MouseButtons = MouseButtons.Left Then e.Graphics.DrawRectangle(Pens.Black, Math.Min(_from.X, _to.X), Math.Min(_from.Y, _to.Y), Math.Abs(_to.X - _from.X), Math.Abs(_to.Y - _from.Y))
         End Sub
 
         Private Sub Render(g As Graphics, sz As Size)
@@ -433,12 +437,30 @@ Namespace AxSCVIEWERLib
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             MyBase.OnMouseDown(e)
             Dim b As Short = If(e.Button = MouseButtons.Right, 2S, If(e.Button = MouseButtons.Middle, 4S, 1S))
+            _from = e.Location : _to = e.Location
             RaiseEvent MouseDownEvent(Me, New _DScviewerEvents_MouseDownEvent(b, e.X, e.Y))
         End Sub
 
         Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
             MyBase.OnMouseMove(e)
+            If e.Button = MouseButtons.Left AndAlso _mode = SCVIEWERLib.enumZoomType.enumZoomPan Then
+                Dim ax, ay, bx, by As Integer
+                ScreenToWorld(_from.X, _from.Y, ax, ay) : ScreenToWorld(e.X, e.Y, bx, by)
+                _center = New PointF(_center.X + ax - bx, _center.Y + ay - by) : _from = e.Location
+            End If
+            If e.Button = MouseButtons.Left Then _to = e.Location : Invalidate()
             RaiseEvent MouseMoveEvent(Me, New _DScviewerEvents_MouseMoveEvent(e.X, e.Y))
+        End Sub
+
+        ' Zoom window: the dragged rectangle, fitted into the control.
+        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+            MyBase.OnMouseUp(e)
+            If _mode <> SCVIEWERLib.enumZoomType.enumZoomWindow OrElse e.Button <> MouseButtons.Left Then Exit Sub
+            Dim x, y As Integer
+            ScreenToWorld((_from.X + e.X) \ 2, (_from.Y + e.Y) \ 2, x, y)
+            _center = New PointF(x, y) : _mode = SCVIEWERLib.enumZoomType.enumZoomNorm
+            _zoom *= CSng(Math.Min(ClientSize.Width / Math.Max(1, Math.Abs(e.X - _from.X)), ClientSize.Height / Math.Max(1, Math.Abs(e.Y - _from.Y))))
+            Invalidate()
         End Sub
 #End Region
 
