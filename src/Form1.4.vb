@@ -601,12 +601,14 @@ Partial Public Class Form1
                         CM2.ShowDialog()
                         CM2 = Nothing
                         '---
+                        ' End stops the process here; Application.Exit from Load left it running
+                        ' under Mono with no window.
                         If modLock.sevLock_IsRegistered = 0 Then
-                            Application.Exit()
+                            End
                         End If
                         '---
                     Else
-                        Application.Exit()
+                        End
                     End If
                     '+++++++++++++++++++++++++++++++++++++
 

@@ -71,8 +71,8 @@ Public Class CommandLineTests
             click()
             Environment.SetEnvironmentVariable("PM_CHILD", Nothing)
             Environment.SetEnvironmentVariable("PM_CHILD_LOG", Nothing)
-            Assert.True(WaitFor(Function() File.Exists(log) AndAlso File.ReadAllText(log).Contains("MSG=")))
-            Assert.StartsWith("TAB=1|TITLE=" & norvoRia.My.Resources.strPLOTVIEWER & " 1: a.plt|FOLDER=" & d & "|PAGES=2", File.ReadAllText(log))
+            Assert.True(WaitFor(Function() File.Exists(log) AndAlso File.ReadAllText(log).Contains("TAB=")))
+            Assert.Contains("TAB=1|TITLE=" & norvoRia.My.Resources.strPLOTVIEWER & " 1: a.plt|FOLDER=" & d & "|PAGES=2", File.ReadAllText(log))
         Next
     End Sub
 End Class

@@ -60,6 +60,7 @@ Public Module Harness
                 Answered.Add(f)
                 Dim text As String = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                 Messages.Add(text)
+                If Environment.GetEnvironmentVariable("PM_CHILD") <> "" Then Console.WriteLine("MSG=" & text.Replace(vbCr, " ").Replace(vbLf, " "))
                 Dim wanted As String = If(Answers.Count > 0, Answers.Dequeue(), "")
                 Dim buttons = f.Controls.OfType(Of Button)().ToList()
                 Dim b = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = wanted)
@@ -211,7 +212,7 @@ Public Module Harness
     ''' <summary>
     ''' PM_CHILD mode: the process was started with a command line of the program's own; Form1 is
     ''' started with it (PM_ANSWERS: the message box answers, "No" by default; a modal form is
-    ''' closed) and what the job left is printed for the parent test to read.
+    ''' closed); each message is printed when shown, what the job left at the end, for the parent test to read.
     ''' </summary>
     Public Function Child() As Integer
         If Environment.GetEnvironmentVariable("PM_CHILD_LOG") <> "" Then Console.SetOut(New StreamWriter(Environment.GetEnvironmentVariable("PM_CHILD_LOG")) With {.AutoFlush = True})
@@ -221,14 +222,13 @@ Public Module Harness
                      Console.WriteLine("DIALOG=" & d.GetType().Name)
                      d.Close()
                  End Sub
+        ' PM_RUN: the program's own start (application framework and message loop), which has to end by itself.
+        If Environment.GetEnvironmentVariable("PM_RUN") <> "" Then GetType(norvoRia.Form1).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
         Dim f = Main
         f.Show()
         Application.DoEvents()
         Dim closed As Boolean = f.IsDisposed
         Console.WriteLine("TAB=" & f.TabControl1.SelectedIndex & "|TITLE=" & If(closed, "", f.TabControl1.SelectedTab.Text) & "|FOLDER=" & f.Button1.Text & "|PAGES=" & If(f.Viewer Is Nothing, -1, f.Viewer.GetNumPages()) & "|CLOSED=" & closed)
-        For Each m In Messages
-            Console.WriteLine("MSG=" & m.Replace(vbCr, " ").Replace(vbLf, " "))
-        Next
         Return 0
     End Function
 
@@ -240,9 +240,11 @@ Public Module Harness
             psi.EnvironmentVariables(env(i)) = env(i + 1)
         Next
         Using p = System.Diagnostics.Process.Start(psi)
-            Dim output As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return output
+            Dim output = p.StandardOutput.ReadToEndAsync()
+            ' A child that does not end within a minute is stopped and reported.
+            If p.WaitForExit(60000) Then Return output.Result
+            p.Kill()
+            Return output.Result & "|STILL RUNNING"
         End Using
     End Function
 End Module
