@@ -85,13 +85,22 @@ Public Class MenuTests
         f.SupportToolStripMenuItem.PerformClick()
         Dim mail As String = "mailto:info@plotmanager.example?subject=" & norvoRia.My.Resources.strSUPPORTREQUEST & " evdeRen PlotManager 1.0.0&body="
         Dim log As String = Opened(mail & Environment.OSVersion.ToString() & ", Viewer ")
-        Assert.Contains(Path.GetDirectoryName(GetType(Harness).Assembly.Location) & "\evdeRen.PlotManager.en.chm" & vbLf, log)
+        Dim manual As String = Path.Combine(Path.GetDirectoryName(GetType(Harness).Assembly.Location), "evdeRen.PlotManager.en.chm")
+        Assert.Contains(manual & vbLf, log)
         Assert.Contains("http://www.plotmanager.example/index_en.php" & vbLf, log)
         Assert.Matches("%0D%0A" & norvoRia.My.Resources.strREGISTEREDTO & ": " & norvoRia.My.Resources.strEVALUATION & " - .*\d\n", log)
         f.InfoToolStripMenuItem.PerformClick()
         Dim copyright As String = Diagnostics.FileVersionInfo.GetVersionInfo(GetType(norvoRia.Form1).Assembly.Location).LegalCopyright
         Assert.StartsWith("evdeRen PlotManager 1.0.0" & vbCrLf & vbCrLf & copyright & " se-eb", LastMessage())
         Assert.Contains(vbCrLf & norvoRia.My.Resources.strEVALUATION & " - ", LastMessage())
+        ' Without the manual the shell fails and the program says so.
+        File.Move(manual, manual & ".gone")
+        Try
+            f.HelpToolStripMenuItem.PerformClick()
+            Assert.Equal(norvoRia.My.Resources.strFILENOTFOUND & ": 'evdeRen.PlotManager.en.chm'!", LastMessage())
+        Finally
+            File.Move(manual & ".gone", manual)
+        End Try
     End Sub
 
     <Fact> Public Sub UpdateCheckComparesPaddedVersionParts()
