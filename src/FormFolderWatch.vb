@@ -48,7 +48,7 @@ Public Class FormFolderWatch
 
     ''' <summary>
     ''' Runs on this form's thread (SynchronizingObject), so the files are handled one after the
-    ''' other. A plot file goes unchanged to the Plot Manager's printer and is then deleted; any
+    ''' other. A plot file goes unchanged to the printer chosen in the Plot Manager tab and is then deleted; any
     ''' other file is left in the folder.
     ''' </summary>
     Private Sub FileSystemWatcher1_Created(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcher1.Created
@@ -56,7 +56,7 @@ Public Class FormFolderWatch
         Try
             Call WaitForFile(e.FullPath)
             If Form1.CheckIfPlotFile(e.FullPath) = True Then
-                RawPrinterHelper.SendFileToPrinter(My.Settings.PM_PrinterName, e.FullPath)
+                RawPrinterHelper.SendFileToPrinter(Form1.ComboBox1.Text, e.FullPath)
                 System.IO.File.Delete(e.FullPath)
                 strResult = My.Resources.strFILEDELETED
             Else

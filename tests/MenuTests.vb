@@ -9,8 +9,10 @@ Public Class MenuTests
     <Fact> Public Sub FolderWatchPrintsNewPlotFilesAndLeavesOthers()
         Dim restore = KeepSettings()
         Try
-            S.PM_PrinterName = "Plotter"
+            ' A first run: the printer is chosen in the Plot Manager tab, not yet saved.
+            S.PM_PrinterName = ""
             Dim f = Start()
+            f.ComboBox1.SelectedItem = "Plotter"
             Dim src As String = NewFolder(), watched As String = NewFolder()
             Dim id As Integer = New Random().Next(100000, 999999)
             File.WriteAllText(Path.Combine(src, "p1.plt"), "IN;SP1;PU0,0;PD" & id & ",0;")
