@@ -19,6 +19,8 @@ Partial Public Class Form1
         ListView1.FullRowSelect = True
         ListView1.MultiSelect = True
         ListView1.HideSelection = False
+        ' Mono sorts added rows only after Sorting has changed, so it is set to None first.
+        ListView1.Sorting = Windows.Forms.SortOrder.None
         ListView1.Sorting = Windows.Forms.SortOrder.Ascending
         ListView1.Columns.Clear()
         ' The other three columns take 325 pixels, so subtracting 350 leaves 25 spare.
@@ -147,6 +149,8 @@ Partial Public Class Form1
         ListView1.FullRowSelect = True
         ListView1.MultiSelect = True
         ListView1.HideSelection = False
+        ' Mono sorts added rows only after Sorting has changed, so it is set to None first.
+        ListView1.Sorting = Windows.Forms.SortOrder.None
         ListView1.Sorting = Windows.Forms.SortOrder.Ascending
         ListView1.Columns.Clear()
         ' This layout must stay identical to ListView1_Fill, because the sorters, SizeChanged and

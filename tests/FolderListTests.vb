@@ -3,7 +3,7 @@ Public Class FolderListTests
     <Fact> Public Sub RefreshListsFolderAndMarksNonPlotFilesRed()
         Dim f = Start()
         ListFolder(f, PlotFolder())
-        Assert.Equal({"a.plt", "b.plt", "c.plt"}, f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(n) n).ToArray())
+        Assert.Equal({"a.plt", "b.plt", "c.plt"}, f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
         Assert.Equal("3", f.Label12.Text)
         Assert.Equal({"c.plt"}, f.ListView1.Items.Cast(Of ListViewItem).Where(Function(i) i.ForeColor = Drawing.Color.Red).Select(Function(i) i.Text).ToArray())
         Assert.Equal(Drawing.Color.Red, f.ToolStripStatusLabel4.ForeColor)
