@@ -223,7 +223,10 @@ Public Module Harness
                      d.Close()
                  End Sub
         ' PM_RUN: the program's own start (application framework and message loop), which has to end by itself.
-        If Environment.GetEnvironmentVariable("PM_RUN") <> "" Then GetType(norvoRia.Form1).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
+        If Environment.GetEnvironmentVariable("PM_RUN") <> "" Then
+            GetType(norvoRia.Form1).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
+            Return 0
+        End If
         Dim f = Main
         f.Show()
         Application.DoEvents()
