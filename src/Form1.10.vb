@@ -72,6 +72,7 @@ Partial Public Class Form1
 
         Dim strPlotDateiQuelle As String = Nothing
         Dim strPfadName As String = Nothing
+        Dim strOpenedFolder As String = Nothing
 
         ' verwendete Plot-Dateien einzeln verarbeiten
         For i As Integer = 0 To ListView1.Items.Count - 1
@@ -98,6 +99,9 @@ Partial Public Class Form1
                     ' A missing file removes its row and stops the whole batch. Files earlier in
                     ' the list are already converted.
                     ListView1.Items(i).Remove()
+                    ToolStripProgressBar1.Visible = False
+                    ToolStripProgressBar1.Style = ProgressBarStyle.Marquee
+                    DateienZaehlenPC()
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
@@ -224,8 +228,9 @@ Partial Public Class Form1
                            MsgBoxStyle.Exclamation, Me.Text)
                 End If
 
+                ' Each folder is opened once, not once for every file in it.
                 'Explorer öffnen wenn gewünscht
-                If CheckBox5.Checked = True And CheckBox4.Checked = True Then
+                If CheckBox5.Checked = True And CheckBox4.Checked = True And strOpenedFolder <> strPfadName Then
                     Try
                         Process.Start(strPfadName & "\" & strFolderFormat)
                     Catch : End Try
@@ -233,9 +238,10 @@ Partial Public Class Form1
                 End If
 
                 'Explorer öffnen wenn gewünscht
-                If CheckBox5.Checked = True And CheckBox4.Checked = False Then
+                If CheckBox5.Checked = True And CheckBox4.Checked = False And strOpenedFolder <> strPfadName Then
                     Process.Start(strPfadName)
                 End If
+                strOpenedFolder = strPfadName
             End If
         Next
 
@@ -452,12 +458,12 @@ Partial Public Class Form1
             ' Dateiname aufsplitten
             Dim strDateiname As String = strPlotDateiQuelle
             Dim strPfadName As String = strDateiname.Substring(0, strDateiname.LastIndexOfAny("\/"))
-            ' This keeps the name between the last "\" and the last ".". "c:\p\a.b.plt" gives
-            ' "a.b". A name without a dot gives a negative length, which goes to CMDLineError.
-            strDateiname = strDateiname.Substring(strDateiname.LastIndexOfAny("\/") + 1, strDateiname.LastIndexOf(".") - strDateiname.LastIndexOfAny("\/") - 1)
+            ' This keeps the name after the last "\" without its extension. "c:\p\a.b.plt" gives
+            ' "a.b", and a name without a dot is kept whole.
+            strDateiname = Path.GetFileNameWithoutExtension(strDateiname.Substring(strDateiname.LastIndexOfAny("\/") + 1))
 
             ' gewählte Plot-Datei öffnen
-            AxScviewer3.LoadFile(strPlotDateiQuelle)
+            If AxScviewer3.LoadFile(strPlotDateiQuelle) <> SCFileError.SCFERR_NOERROR Then GoTo CMDLineError
 
             ' Rotation einstellen
             AxScviewer3.Rotation = dblRotation

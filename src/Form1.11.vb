@@ -151,10 +151,11 @@ Partial Public Class Form1
     Public Function CheckPenSetFile() As Boolean
 
         Dim strPPS As String = My.Settings.PersonalPenSettingsCurrent
+        Dim reader As XmlReader = Nothing
 
         Try
 
-            Dim reader As XmlReader = XmlReader.Create(strPPS)
+            reader = XmlReader.Create(strPPS)
 
             If reader.ReadToFollowing("iPM_PersonalPenSettings") = True Then
 
@@ -187,6 +188,7 @@ Partial Public Class Form1
 
             ' Every exception arrives here, including a malformed file or a bad Version, and shows
             ' the file-not-found text. An empty path shows no message but still opens the picker.
+            If reader IsNot Nothing Then reader.Close()
             If Not My.Settings.PersonalPenSettingsCurrent = "" Then
                 MsgBox((My.Resources.strFILENOTFOUND & ": '" & strPPS & "'!"), MsgBoxStyle.Exclamation, My.Resources.strPERSONALPENSETTINGS)
             End If
@@ -225,15 +227,16 @@ Partial Public Class Form1
     Public Sub UsePenTable()
 
         Dim strPPS As String = My.Settings.PersonalPenSettingsCurrent
+        Dim reader As XmlReader = Nothing
 
         Try
 
-            Dim reader As XmlReader = XmlReader.Create(strPPS)
+            reader = XmlReader.Create(strPPS)
 
             Dim i As Integer = 0
             ' Exactly 256 pen entries (i from 0 to 255) are read in document order. If the file
-            ' runs out of entries, the read throws and the Catch ends the loop silently, and the
-            ' pens already applied stay set.
+            ' runs out of entries, the read throws and the Catch closes the file and ends the loop
+            ' silently, and the pens already applied stay set.
             Do
                 Dim iNumber As Integer
 
@@ -275,7 +278,7 @@ Partial Public Class Form1
             reader.Close()
 
         Catch
-
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
     End Sub
@@ -349,7 +352,7 @@ Partial Public Class Form1
 
             SaveFileDialog1.Reset()
             ' The extension is stripped for the suggested name, so part.plt gives part.
-            SaveFileDialog1.FileName = PlotViewerFileName(TabControl1.SelectedIndex).Substring(0, PlotViewerFileName(TabControl1.SelectedIndex).LastIndexOf("."))
+            SaveFileDialog1.FileName = Path.GetFileNameWithoutExtension(PlotViewerFileName(TabControl1.SelectedIndex))
             SaveFileDialog1.InitialDirectory = My.Settings.FD_PV_ExportPlotFile
 
             SaveFileDialog1.Filter = "*.bmp - BMP (Windows Bitmap)|*.bmp|" _
@@ -483,8 +486,8 @@ Partial Public Class Form1
 
                 Me.Cursor = Cursors.Default
 
-                ' This message appears even when the access-denied message above was shown.
-                MsgBox(My.Resources.strPLOTVIEWER & ": " & My.Resources.strCOMPLETED & "!", MsgBoxStyle.Information, Me.Text)
+                ' This message appears only when the access-denied message above was not shown.
+                If s1 <> s2 Then MsgBox(My.Resources.strPLOTVIEWER & ": " & My.Resources.strCOMPLETED & "!", MsgBoxStyle.Information, Me.Text)
 
             Else
                 Exit Sub

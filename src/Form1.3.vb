@@ -21,7 +21,7 @@ Partial Public Class Form1
 
             ' %0D%0A is an encoded line break in the mailto body. The mail opens in the user's
             ' default mail client and is not sent automatically.
-            Process.Start("mailto:support@plotmanager.example?subject=" & My.Resources.strSUPPORTREQUEST & " evdeRen PlotManager " & Version & "&body=" & errmess & "%0D%0A" & _
+            Process.Start("mailto:support@plotmanager.example?subject=" & My.Resources.strSUPPORTREQUEST & " evdeRen PlotManager " & Version & "&body=" & Uri.EscapeDataString(errmess) & "%0D%0A" & _
                                              Environment.OSVersion.ToString & ", Viewer " & ViewerVersion & "%0D%0A" & My.Resources.strREGISTEREDTO & ": " & USERNAME)
             ' Only this exception type ends the application, and only after the message and mail
             ' draft have been shown. The check compares the bare type name, not the namespace.

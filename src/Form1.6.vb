@@ -309,6 +309,8 @@ Partial Public Class Form1
         ' ItemCheck fires before the state changes, so CurrentValue is the old state. This ties
         ' the copies column to the box: checking writes the up-down value, or 1 when that is 0,
         ' and unchecking writes 0. Example: with the up-down at 3, checking a row writes "3".
+        ' A change made while Ctrl or Shift is held is reverted by ItemChecked, so it keeps the copies.
+        If Control.ModifierKeys = Keys.Control Or Control.ModifierKeys = Keys.Shift Then Exit Sub
         If e.CurrentValue = CheckState.Unchecked Then
             If NumericUpDown2.Value > 0 Then
                 ListView1.Items(e.Index).SubItems(3).Text = NumericUpDown2.Value

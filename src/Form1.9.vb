@@ -437,7 +437,7 @@ Partial Public Class Form1
             PLOTMANAGER_SR.WriteLine("<tr><td colspan=7 height=10>&nbsp;</td></tr>")
             PLOTMANAGER_SR.WriteLine("<tr><td class=head_l colspan=5><div align=right>" & My.Resources.strTOTAL & ":</div></td>")
             PLOTMANAGER_SR.WriteLine("<td class=head_r><div align=right>" & Format(DR_AREA_SUMME, FormatDecimalPoint) & "</div></td>")
-            PLOTMANAGER_SR.WriteLine("<td class=head_r><div align=right>" & SUM_PAGES & "</div></td><tr>")
+            PLOTMANAGER_SR.WriteLine("<td class=head_r><div align=right>" & SUM_PAGES & "</div></td></tr>")
             PLOTMANAGER_SR.WriteLine("<tr><td colspan=7><div align=justify>" & My.Resources.strRECORDNOTE & "</div></td></tr>")
             PLOTMANAGER_SR.WriteLine("</table>")
             PLOTMANAGER_SR.WriteLine("</body>")

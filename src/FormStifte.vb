@@ -136,60 +136,62 @@ Public Class FormStifte
 
         ' Reads exactly 256 pens. The file must hold at least that many, each with Number, Width,
         ' Color, Style and State in that order; otherwise the read past the end throws.
-        Do
-            reader.ReadToFollowing("Number")
-            Pen = reader.ReadElementContentAsInt()
+        Try
+            Do
+                reader.ReadToFollowing("Number")
+                Pen = reader.ReadElementContentAsInt()
 
-            reader.ReadToFollowing("Width")
-            ' The file stores width in inches. For example, 0.01 becomes 0.254 mm and is shown as
-            ' "0.25". The string-to-Double conversion uses the current culture, matching how
-            ' SavePenSetFile writes it.
-            Width = reader.ReadElementContentAsString() * 25.4
+                reader.ReadToFollowing("Width")
+                ' The file stores width in inches. For example, 0.01 becomes 0.254 mm and is shown as
+                ' "0.25". The string-to-Double conversion uses the current culture, matching how
+                ' SavePenSetFile writes it.
+                Width = reader.ReadElementContentAsString() * 25.4
 
-            reader.ReadToFollowing("Color")
-            Color = reader.ReadElementContentAsInt()
+                reader.ReadToFollowing("Color")
+                Color = reader.ReadElementContentAsInt()
 
-            reader.ReadToFollowing("Style")
-            Style = reader.ReadElementContentAsInt()
+                reader.ReadToFollowing("Style")
+                Style = reader.ReadElementContentAsInt()
 
-            reader.ReadToFollowing("State")
-            State = reader.ReadElementContentAsInt()
+                reader.ReadToFollowing("State")
+                State = reader.ReadElementContentAsInt()
 
-            If CheckBox1.Checked = True Then
+                If CheckBox1.Checked = True Then
 
-                ' Lists the pen only if the drawing in Form1.Viewer uses that pen number.
-                For ItemID = 0 To Form1.Viewer.GetNumPens - 1
+                    ' Lists the pen only if the drawing in Form1.Viewer uses that pen number.
+                    For ItemID = 0 To Form1.Viewer.GetNumPens - 1
 
-                    If Pen = Form1.Viewer.EnumeratePen(ItemID) Then
-                        item = ListView1.Items.Add(Pen)
-                        item.SubItems.Add(Format(Width, "#0.00"))
-                        item.SubItems.Add(Color)
-                        item.SubItems.Add(Style)
-                        item.SubItems.Add(State)
-                    End If
+                        If Pen = Form1.Viewer.EnumeratePen(ItemID) Then
+                            item = ListView1.Items.Add(Pen)
+                            item.SubItems.Add(Format(Width, "#0.00"))
+                            item.SubItems.Add(Color)
+                            item.SubItems.Add(Style)
+                            item.SubItems.Add(State)
+                        End If
 
-                Next
+                    Next
 
-            Else
-                item1 = ListView1.Items.Add(Pen)
-                item1.SubItems.Add(Format(Width, "#0.00"))
-                item1.SubItems.Add(Color)
-                item1.SubItems.Add(Style)
-                item1.SubItems.Add(State)
-            End If
+                Else
+                    item1 = ListView1.Items.Add(Pen)
+                    item1.SubItems.Add(Format(Width, "#0.00"))
+                    item1.SubItems.Add(Color)
+                    item1.SubItems.Add(Style)
+                    item1.SubItems.Add(State)
+                End If
 
-            ' Filled for every pen, shown or not. Width is converted back to inches.
-            PenArray(count, 0) = Pen.ToString
-            PenArray(count, 1) = (Width / 25.4).ToString
-            PenArray(count, 2) = Color.ToString
-            PenArray(count, 3) = Style.ToString
-            PenArray(count, 4) = State.ToString
+                ' Filled for every pen, shown or not. Width is converted back to inches.
+                PenArray(count, 0) = Pen.ToString
+                PenArray(count, 1) = (Width / 25.4).ToString
+                PenArray(count, 2) = Color.ToString
+                PenArray(count, 3) = Style.ToString
+                PenArray(count, 4) = State.ToString
 
-            count = count + 1
+                count = count + 1
 
-        Loop Until count > 255
-
-        reader.Close()
+            Loop Until count > 255
+        Finally
+            reader.Close()
+        End Try
 
         ' Selecting row 0 raises SelectedIndexChanged, which fills the editors. If the list is
         ' empty, Item(0) throws and the editors are disabled and reset to defaults.

@@ -11,11 +11,11 @@ Public Class CommandLineTests
     End Function
 
     <Fact> Public Sub ConvertsToEachFormatWithTheSwitches()
-        ' Paths keep their case; switches may be written in capitals.
+        ' Paths keep their case; switches may be written in capitals; a name without an extension is kept whole.
         Dim d = Directory.CreateDirectory(Path.Combine(PlotFolder(), "Plots")).FullName
-        File.Copy(Path.Combine(d, "..", "a.plt"), Path.Combine(d, "a.plt"))
+        File.Copy(Path.Combine(d, "..", "a.plt"), Path.Combine(d, "a"))
         File.WriteAllText(Path.Combine(d, "Pens.xml"), "<iPM_PersonalPenSettings><Version>1</Version></iPM_PersonalPenSettings>")
-        Dim output = Run(Path.Combine(d, "a.plt"), "/E(pdf, pdfa-1b,png) /s(62.5) /r(90) /b(8) /d(150) /P(""" & Path.Combine(d, "Pens.xml").Replace("/", "\") & """) /G /f /n")
+        Dim output = Run(Path.Combine(d, "a"), "/E(pdf, pdfa-1b,png) /s(62.5) /r(90) /b(8) /d(150) /P(""" & Path.Combine(d, "Pens.xml").Replace("/", "\") & """) /G /f /n")
         Assert.Contains("CLOSED=True", output)
         Assert.DoesNotContain(norvoRia.My.Resources.strPLOTCONVERTER, output)
         Dim common = {"Scale: 0.625", "Color depth: 8", "Resolution: 150"}

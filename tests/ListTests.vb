@@ -196,6 +196,13 @@ Public Class ListTests
         Row(f, "b.plt").Checked = False
         Assert.Equal("0,0,5", Copies(f))
         Assert.Equal("1/5/1", Counters(f))
+        ' With Ctrl held (in Mono's keyboard state) a click on a box is reverted, and the row keeps its copies.
+        Dim keyState = CType(Field(GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Keyboard", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), "key_state_table"), Byte())
+        keyState(Keys.ControlKey) = &H80
+        Row(f, "c.plt").Checked = False
+        keyState(Keys.ControlKey) = 0
+        Assert.True(Row(f, "c.plt").Checked)
+        Assert.Equal("0,0,5", Copies(f))
         Row(f, "a.plt").Selected = True
         key(Keys.Left)
         key(Keys.Right)

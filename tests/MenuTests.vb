@@ -135,9 +135,9 @@ Public Class MenuTests
         Assert.Empty(Messages.Skip(1))
         Application.OnThreadException(New Exception("boom"))
         Assert.Contains(norvoRia.My.Resources.strUNEXPECTEDERROR & ": " & vbNewLine & "boom" & vbNewLine & vbNewLine & norvoRia.My.Resources.strCONTACTSUPPORT & "!", Messages)
-        Dim mail As String = "mailto:support@plotmanager.example?subject=" & norvoRia.My.Resources.strSUPPORTREQUEST & " evdeRen PlotManager 1.0.0&body=" & norvoRia.My.Resources.strUNEXPECTEDERROR & ": "
+        Dim mail As String = "mailto:support@plotmanager.example?subject=" & norvoRia.My.Resources.strSUPPORTREQUEST & " evdeRen PlotManager 1.0.0&body=" & Uri.EscapeDataString(norvoRia.My.Resources.strUNEXPECTEDERROR & ": " & vbNewLine & "boom") & "%0D%0A"
         Dim log As String = Opened(mail)
-        Assert.Contains(mail & vbCrLf & "boom%0D%0A" & Environment.OSVersion.ToString() & ", Viewer ", log)
+        Assert.Contains(mail & Environment.OSVersion.ToString() & ", Viewer ", log)
         Assert.DoesNotContain("favorites.xml", log)
         Assert.False(f.IsDisposed)
     End Sub

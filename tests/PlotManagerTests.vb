@@ -50,7 +50,7 @@ Public Class PlotManagerTests
         Assert.Contains("<td class=field_l>a.plt</td><td class=field_r><div align=right>1/2</div></td><td class=field_r>420 x 297</td><td class=field_r>100 x 50</td><td class=field_r>" & norvoRia.My.Resources.strLANDSCAPE & "</td><td class=field_r><div align=right>0.01</div></td><td class=field_r><div align=right>2</div></td></tr>", html)
         Assert.Contains("<td class=field_l>a.plt</td><td class=field_r><div align=right>2/2</div></td><td class=field_r>420 x 297</td><td class=field_r>50 x 200</td><td class=field_r>" & norvoRia.My.Resources.strPORTRAIT & "</td>", html)
         Assert.Contains("<td class=field_l>b.plt</td><td class=field_r><div align=right>1/1</div></td><td class=field_r><font color=""#FF0000"">" & norvoRia.My.Resources.strNOTDEFINED & "</font></td><td class=field_r>50 x 100</td>", html)
-        Assert.Contains("<div align=right>0.04</div></td>" & vbLf & "<td class=head_r><div align=right>5</div></td><tr>", html)
+        Assert.Contains("<div align=right>0.04</div></td>" & vbLf & "<td class=head_r><div align=right>5</div></td></tr>", html)
         Assert.Contains(record.FullName, Opened(record.FullName))
     End Sub
 

@@ -125,6 +125,13 @@ Public Class ViewerTests
             Next
             Assert.Equal({"Plot Viewer: Completed!"}, Messages.Where(Function(m) m.StartsWith("Plot Viewer")).ToArray())
             Assert.Equal(5, S.PV_FilterIndex)
+            ' A file without an extension is suggested under its whole name.
+            File.Copy(Path.Combine(dir, "a.plt"), Path.Combine(dir, "plot"))
+            Pick(Path.Combine(dir, "plot"))
+            f.File1ToolStripMenuItem.PerformClick()
+            Pick(Nothing, 0, suggested)
+            f.File3ToolStripMenuItem.PerformClick()
+            Assert.Equal({"a", "plot"}, suggested)
         Finally
             S.PVE_Scale = old(0) : S.PVE_ColorDepth = old(1) : S.PVE_Resolution = old(2) : S.Units = old(3) : S.PV_FilterIndex = old(4)
         End Try
