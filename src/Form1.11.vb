@@ -165,7 +165,7 @@ Partial Public Class Form1
                 ' and ends up in the Catch below.
                 Dim iVSN As Integer = reader.ReadElementContentAsString
 
-                If iVSN = 1 Then
+                If iVSN = PersonalPenSettingsVersion Then
                     reader.Close()
                     Return True
                 Else
@@ -415,10 +415,10 @@ Partial Public Class Form1
                     Case 7 : strExpT = "gbr"
                     Case 8 : strExpT = "jpeg"
                     Case 9 : strExpT = "pcx"
-                    Case 10 : strExpT = "pdf" : Viewer.PDFWriterFormat = 0 'PDF
-                    Case 11 : strExpT = "pdf" : Viewer.PDFWriterFormat = 1 'PDF/A-1B
-                    Case 12 : strExpT = "pdf" : Viewer.PDFWriterFormat = 2 'PDF/A-2B
-                    Case 13 : strExpT = "pdfraster" : Viewer.PDFWriterFormat = 0 'PDF
+                    Case 10 : strExpT = "pdf" : Viewer.PDFWriterFormat = SCPDFWriterFormat.SCPDFWFT_PDFAUTO 'PDF
+                    Case 11 : strExpT = "pdf" : Viewer.PDFWriterFormat = SCPDFWriterFormat.SCPDFWFT_PDFA1B 'PDF/A-1B
+                    Case 12 : strExpT = "pdf" : Viewer.PDFWriterFormat = SCPDFWriterFormat.SCPDFWFT_PDFA2B 'PDF/A-2B
+                    Case 13 : strExpT = "pdfraster" : Viewer.PDFWriterFormat = SCPDFWriterFormat.SCPDFWFT_PDFAUTO 'PDF
                     Case 14 : strExpT = "png"
                     Case 15 : strExpT = "ps"
                     Case 16 : strExpT = "svg"

@@ -181,7 +181,7 @@ Partial Public Class Form1
             .Mirror = 0
             .Monochrome = False
             .PDFLargeFormatMode = 1
-            .PDFWriterFormat = 0
+            .PDFWriterFormat = SCVIEWERLib.SCPDFWriterFormat.SCPDFWFT_PDFAUTO
             .PrintCenterOnPaper = True
             .PrintFitToPaper = True
             .PrintScale = 100
@@ -226,7 +226,7 @@ Partial Public Class Form1
             .Mirror = 0
             .Monochrome = False
             .PDFLargeFormatMode = 1
-            .PDFWriterFormat = 0
+            .PDFWriterFormat = SCVIEWERLib.SCPDFWriterFormat.SCPDFWFT_PDFAUTO
             .PrintCenterOnPaper = True
             .PrintFitToPaper = True
             .PrintScale = 100
@@ -268,7 +268,7 @@ Partial Public Class Form1
             .Mirror = 0
             .Monochrome = False
             .PDFLargeFormatMode = 1
-            .PDFWriterFormat = 0
+            .PDFWriterFormat = SCVIEWERLib.SCPDFWriterFormat.SCPDFWFT_PDFAUTO
             .PrintCenterOnPaper = True
             .PrintFitToPaper = True
             .PrintScale = 100
@@ -310,7 +310,7 @@ Partial Public Class Form1
             .Mirror = 0
             .Monochrome = False
             .PDFLargeFormatMode = 1
-            .PDFWriterFormat = 0
+            .PDFWriterFormat = SCVIEWERLib.SCPDFWriterFormat.SCPDFWFT_PDFAUTO
             .PrintCenterOnPaper = True
             .PrintFitToPaper = True
             .PrintScale = 100
@@ -379,7 +379,7 @@ Partial Public Class Form1
             .Mirror = 0
             .Monochrome = False
             .PDFLargeFormatMode = 1
-            .PDFWriterFormat = 0
+            .PDFWriterFormat = SCVIEWERLib.SCPDFWriterFormat.SCPDFWFT_PDFAUTO
             .PrintCenterOnPaper = True
             .PrintFitToPaper = True
             .PrintScale = 100
@@ -422,7 +422,7 @@ Partial Public Class Form1
             .Mirror = 0
             .Monochrome = False
             .PDFLargeFormatMode = 1
-            .PDFWriterFormat = 0
+            .PDFWriterFormat = SCVIEWERLib.SCPDFWriterFormat.SCPDFWFT_PDFAUTO
             .PrintCenterOnPaper = True
             .PrintFitToPaper = True
             .PrintScale = 100
@@ -466,7 +466,7 @@ Partial Public Class Form1
             .Mirror = 0
             .Monochrome = False
             .PDFLargeFormatMode = 1
-            .PDFWriterFormat = 0
+            .PDFWriterFormat = SCVIEWERLib.SCPDFWriterFormat.SCPDFWFT_PDFAUTO
             .PrintCenterOnPaper = True
             .PrintFitToPaper = True
             .PrintScale = 100

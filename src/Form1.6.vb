@@ -403,7 +403,7 @@ Partial Public Class Form1
                 Else
                     ' Without personal pen settings, all 256 pens (0 to 255) are switched on.
                     For idy = 0 To 255
-                        AxScviewer1.SetPenState(idy, 1)
+                        AxScviewer1.SetPenState(idy, SCVIEWERLib.SCPenState.SCPS_NORMAL)
                     Next
                 End If
                 OpenFileInPlotViewer21ToolStripMenuItem.Enabled = True

@@ -380,7 +380,7 @@ Restart:
             AutoRotation()
 
             'Datei auf Fenster anpassen
-            Viewer.SetZoomType(1)
+            Viewer.SetZoomType(SCVIEWERLib.enumZoomType.enumZoomNorm)
 
             'Verwendete Datei erfassen
             PlotViewerPathName(TabControl1.SelectedIndex) = PlotFile.Substring(0, PlotFile.LastIndexOfAny("\/"))
@@ -398,7 +398,7 @@ Restart:
             Else
                 'Nur relevant, wenn beim letzten UsePenTable-Aufruf UsePenTable eingestellt war.
                 For dNr As Integer = 0 To 255
-                    Viewer.SetPenState(dNr, 1)
+                    Viewer.SetPenState(dNr, SCVIEWERLib.SCPenState.SCPS_NORMAL)
                 Next
             End If
 
@@ -416,7 +416,7 @@ Restart:
         ' applied again because pages can differ in orientation.
         Viewer.CurrentPage = ToolStripComboBox1.SelectedIndex
         AutoRotation()
-        Viewer.SetZoomType(1)
+        Viewer.SetZoomType(SCVIEWERLib.enumZoomType.enumZoomNorm)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

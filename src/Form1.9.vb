@@ -130,7 +130,7 @@ Partial Public Class Form1
                     If RadioButton1.Checked = True Then
 
                         'FEHLERHAFTE PLOTDATEIEN WERDEN UEBERGANGEN
-                        If AxScviewer3.LoadFile(Dateiname) = -1 Then
+                        If AxScviewer3.LoadFile(Dateiname) = SCVIEWERLib.SCFileError.SCFERR_NOERROR Then
 
                             'LADE PENSETTINGS
                             AxScviewer3.UsePenTable = My.Settings.PersonalPenSettings
@@ -163,7 +163,7 @@ Partial Public Class Form1
 
                                 'STIFTE AKTIV SCHALTEN - VOREINSTELLUNG
                                 For m As Integer = 0 To 255
-                                    AxScviewer3.SetPenState(m, 1)
+                                    AxScviewer3.SetPenState(m, SCVIEWERLib.SCPenState.SCPS_NORMAL)
                                 Next
 
                             End If
@@ -360,7 +360,7 @@ Partial Public Class Form1
                     Dateiname = STR_RECORD_FILENAME
 
                     'PRÜFEN, OB ZIELDATEI GELADEN WERDE KANN
-                    If AxScviewer3.LoadFile(Dateiname) = -1 Then
+                    If AxScviewer3.LoadFile(Dateiname) = SCVIEWERLib.SCFileError.SCFERR_NOERROR Then
 
                         'SEITENANZAHL AKTUALISIEREN
                         SUM_PAGES = SUM_PAGES + AxScviewer3.GetNumPages * CInt(ListView1.Items(iRec).SubItems(3).Text.ToString)

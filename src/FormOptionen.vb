@@ -196,7 +196,7 @@ Public Class FormOptionen
             With writer
                 .WriteStartDocument()
                 .WriteStartElement("iPM_PersonalPenSettings")
-                .WriteElementString("Version", "1")
+                .WriteElementString("Version", Form1.PersonalPenSettingsVersion)
                 For count As Integer = 0 To 255
                     .WriteStartElement("Pen")
                     .WriteElementString("Number", count.ToString)

@@ -96,9 +96,9 @@ Public Class FormStifte
                 Form1.AxScviewer22.SetPenState(PenNumber, PenState)
                 Form1.AxScviewer23.SetPenState(PenNumber, PenState)
             Else
-                Form1.AxScviewer21.SetPenState(PenNumber, 1)
-                Form1.AxScviewer22.SetPenState(PenNumber, 1)
-                Form1.AxScviewer23.SetPenState(PenNumber, 1)
+                Form1.AxScviewer21.SetPenState(PenNumber, SCVIEWERLib.SCPenState.SCPS_NORMAL)
+                Form1.AxScviewer22.SetPenState(PenNumber, SCVIEWERLib.SCPenState.SCPS_NORMAL)
+                Form1.AxScviewer23.SetPenState(PenNumber, SCVIEWERLib.SCPenState.SCPS_NORMAL)
             End If
         Catch
         End Try
@@ -343,7 +343,7 @@ Public Class FormStifte
         With writer
             .WriteStartDocument()
             .WriteStartElement("iPM_PersonalPenSettings")
-            .WriteElementString("Version", "1")
+            .WriteElementString("Version", Form1.PersonalPenSettingsVersion)
 
             For count = 0 To 255
 
