@@ -1,4 +1,4 @@
-''' <summary>Jobs 9, 10 and 23: the command-line converter, opening a file from the command line, and opening it in a new window (child processes).</summary>
+''' <summary>The command-line converter, opening a file from the command line, and opening it in a new window (child processes).</summary>
 Public Class CommandLineTests
     ''' <summary>Runs the program (Harness.Child) on the file, written with backslashes as the start script does, and the switches.</summary>
     Private Shared Function Run(file As String, switches As String, ParamArray env As String()) As String

@@ -1,4 +1,4 @@
-''' <summary>Job 2: the folder list, its filter and the plot-file marking.</summary>
+''' <summary>The folder list, its filter and the plot-file marking.</summary>
 Public Class FolderListTests
     <Fact> Public Sub RefreshListsFolderAndMarksNonPlotFilesRed()
         Dim f = Start()

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 1: the licence rules of the start (days left, expiry, clock set back). Each start runs in a
+''' The licence rules of the start (days left, expiry, clock set back). Each start runs in a
 ''' process of its own with a home folder of its own, where the stand-in's stored trial state is
 ''' written as a user's machine would hold it (install date, expired flag).
 ''' </summary>

@@ -1,4 +1,4 @@
-''' <summary>Jobs 2 (column sort, open folder), 3 (preview), 4 (favourites), 5 (drag-and-drop list) and 6 (copies and counters).</summary>
+''' <summary>Column sort and open folder, preview, favourites, the drag-and-drop list, and copies and counters.</summary>
 Public Class ListTests
     Private Shared Function Row(f As norvoRia.Form1, name As String) As ListViewItem
         Return f.ListView1.Items.Cast(Of ListViewItem).First(Function(i) Path.GetFileName(i.Text) = name)

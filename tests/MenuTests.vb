@@ -1,4 +1,4 @@
-''' <summary>Jobs 20 (FolderWatch), 21 (registration), 22 (help, homepage, support, update, info), 24 (unexpected-error handler) and 25 (exit).</summary>
+''' <summary>FolderWatch, registration, help, homepage, support, update, info, the unexpected-error handler and exit.</summary>
 Public Class MenuTests
     Private Shared ReadOnly S As norvoRia.My.MySettings = norvoRia.My.MySettings.Default
 

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Jobs 18 (options dialog) and 19 (personal pen settings: create, load, edit in FormStifte, applied to the viewers).</summary>
+''' <summary>The options dialog and the personal pen settings (create, load, edit in FormStifte, applied to the viewers).</summary>
 Public Class OptionsTests
     Private Shared ReadOnly S As norvoRia.My.MySettings = norvoRia.My.MySettings.Default
 

@@ -1,4 +1,4 @@
-''' <summary>Jobs 7 and 8: Plot Manager output (Button4: raw copy, print, system command, output record) and the Plot Converter (Button7).</summary>
+''' <summary>Plot Manager output (Button4: raw copy, print, system command, output record) and the Plot Converter (Button7).</summary>
 Public Class PlotManagerTests
     ''' <summary>Starts the main window on a fresh plot folder, the Plot Manager (1) or Converter (2) tab, printer Plotter; returns the folder.</summary>
     Private Shared Function Open(ByRef f As norvoRia.Form1, tab As Integer) As String

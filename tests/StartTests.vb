@@ -1,4 +1,4 @@
-''' <summary>Job 1: the licence start, the main window with its texts, and the settings it restores.</summary>
+''' <summary>The licence start, the main window with its texts, and the settings it restores.</summary>
 Public Class StartTests
     <Fact> Public Sub FirstStartShowsEvaluationAndMainWindow()
         Dim f = Start()

@@ -1,4 +1,4 @@
-''' <summary>Jobs 11-17: plot viewers 1-3, export, print, edit, zoom, information and measure.</summary>
+''' <summary>Plot viewers 1-3, export, print, edit, zoom, information and measure.</summary>
 Public Class ViewerTests
     Private Shared ReadOnly S As norvoRia.My.MySettings = norvoRia.My.MySettings.Default
 
