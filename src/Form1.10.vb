@@ -6,7 +6,7 @@ Partial Public Class Form1
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         'wenn keine Dateien geöffnet, Meldung ausgeben
-        If CInt(Label22.Text.ToString) < 1 Then
+        If CInt(Label22.Text) < 1 Then
             ' CInt on Label22 throws if the label does not hold a number.
             MsgBox(My.Resources.strPLOTCONVERTER & ": " & My.Resources.strNOFILESSELECTED & "!", MsgBoxStyle.Exclamation, Me.Text)
             Exit Sub
@@ -18,42 +18,42 @@ Partial Public Class Form1
         ToolStripProgressBar1.Minimum = 0
         ' Label22 must hold an integer. Value grows by one per checked item, so this number must
         ' match the count of checked items or Value would pass Maximum.
-        ToolStripProgressBar1.Maximum = Label22.Text.ToString
+        ToolStripProgressBar1.Maximum = Label22.Text
         ToolStripProgressBar1.Visible = True
 
         ' Ausgabemodus für AccuSoft PDFWriter festlegen
-        Dim strFormatForSubfolder As String = Mid(ComboBox2.Text, ComboBox2.Text.IndexOf(" - ") + 4,
+        Dim strExportFormat As String = Mid(ComboBox2.Text, ComboBox2.Text.IndexOf(" - ") + 4,
                                         ComboBox2.Text.IndexOf(" (") - ComboBox2.Text.IndexOf(" - ") - 3)
         ' The format name is the text between " - " and " (" in ComboBox2. For "XX - abc (y)",
         ' IndexOf(" - ") is 2, so Mid starts at position 6, and the length is 8 - 2 - 3 = 3, which
         ' gives "abc". It is lowercased because the tests below compare against lowercase
         ' literals.
-        strFormatForSubfolder = LCase(strFormatForSubfolder)
-        Dim strFolderFormat As Object = strFormatForSubfolder
+        strExportFormat = LCase(strExportFormat)
+        Dim strFolderFormat As Object = strExportFormat
         ' The writer format is reset to automatic first so that a PDF/A choice from an earlier run
         ' does not stay on the control.
         AxScviewer3.PDFWriterFormat = SCPDFWriterFormat.SCPDFWFT_PDFAUTO
         ' For PDF/A, Export is given "pdf" and PDFWriterFormat picks the variant, while
         ' strFolderFormat keeps "pdfa-1b" or "pdfa-2b" as the subfolder name.
-        If strFormatForSubfolder = "pdf/a-1b" Then
+        If strExportFormat = "pdf/a-1b" Then
             AxScviewer3.PDFWriterFormat = SCPDFWriterFormat.SCPDFWFT_PDFA1B
-            strFormatForSubfolder = "pdf"
+            strExportFormat = "pdf"
             strFolderFormat = "pdfa-1b"
         End If
-        If strFormatForSubfolder = "pdf/a-2b" Then
+        If strExportFormat = "pdf/a-2b" Then
             AxScviewer3.PDFWriterFormat = SCPDFWriterFormat.SCPDFWFT_PDFA2B
-            strFormatForSubfolder = "pdf"
+            strExportFormat = "pdf"
             strFolderFormat = "pdfa-2b"
         End If
 
         ' Dateiendung des Ausgabeformats verarbeiten
-        Dim DateyExportForm As String = Mid(ComboBox2.Text, 3, 3)
+        Dim Dateiendung As String = Mid(ComboBox2.Text, 3, 3)
         ' The file extension is taken from character positions 3 to 5 of the ComboBox2 text. Trim
         ' lets a two-letter extension such as "ps" pass.
-        DateyExportForm = Trim(DateyExportForm)
+        Dateiendung = Trim(Dateiendung)
 
         'Zoomfaktor umrechnen
-        Dim Zoom As Double = CDec(NumericUpDown5.Value / 100)
+        Dim Zoom As Double = NumericUpDown5.Value / 100
         Dim ColorDepth As Integer = ComboBox3.SelectedIndex
         ' Indices other than 0 and 1 are passed to Export unchanged.
         Select Case ColorDepth
@@ -78,7 +78,6 @@ Partial Public Class Form1
         For i As Integer = 0 To ListView1.Items.Count - 1
 
             Dim PlotDateiZiel As String = Nothing
-            Dim PlotDameZiel As String = Nothing
 
             'wenn Datei für die Verarbeitung ausgewählt wurde
             If ListView1.Items(i).Checked = True Then
@@ -90,11 +89,10 @@ Partial Public Class Form1
                     Case True : strPlotDateiQuelle = ListView1.Items(i).Text
                     Case False : strPlotDateiQuelle = Button1.Text & "\" & ListView1.Items(i).Text
                 End Select
-                PlotDateiZiel = strPlotDateiQuelle
 
                 'wenn Datei nicht mehr existiert wegen Verlust/Löschung etc.
-                If File.Exists(PlotDateiZiel) = False Then
-                    MsgBox(My.Resources.strFILENOTFOUND & ": '" & PlotDateiZiel & "'!",
+                If File.Exists(strPlotDateiQuelle) = False Then
+                    MsgBox(My.Resources.strFILENOTFOUND & ": '" & strPlotDateiQuelle & "'!",
                                MsgBoxStyle.Exclamation, Me.Text)
                     ' A missing file removes its row and stops the whole batch. Files earlier in
                     ' the list are already converted.
@@ -107,16 +105,16 @@ Partial Public Class Form1
                 End If
 
                 'Plot-Datei aufsplitten in Dateiname und Dateipfad
-                strPfadName = PlotDateiZiel.Substring(0, PlotDateiZiel.LastIndexOfAny("\/"))
+                strPfadName = strPlotDateiQuelle.Substring(0, strPlotDateiQuelle.LastIndexOfAny("\/"))
 
                 'Plotdatei-Ziel weitestgehend zusammenbasteln
-                Dim PlotDateiName As New System.IO.FileInfo(PlotDateiZiel)
+                Dim PlotDateiName As New System.IO.FileInfo(strPlotDateiQuelle)
                 ' The name is rebuilt without its last extension: "a.b.plt" gives "a.b". With no
                 ' dot, the loop runs zero times and the whole name is kept.
                 Dim strDateinameSplit As String() = Split(PlotDateiName.Name, ".")
-                PlotDameZiel = strDateinameSplit(0)
+                PlotDateiZiel = strDateinameSplit(0)
                 For n As Integer = 1 To UBound(strDateinameSplit) - 1
-                    PlotDameZiel = PlotDameZiel & "." & strDateinameSplit(n)
+                    PlotDateiZiel = PlotDateiZiel & "." & strDateinameSplit(n)
                 Next n
 
                 'mit oder ohne Unterordner?
@@ -127,16 +125,16 @@ Partial Public Class Form1
                         System.IO.Directory.CreateDirectory(strPfadName & "\" & strFolderFormat)
                     Catch
                     End Try
-                    PlotDameZiel = strPfadName & "\" & strFolderFormat & "\" & PlotDameZiel & "." & DateyExportForm
+                    PlotDateiZiel = strPfadName & "\" & strFolderFormat & "\" & PlotDateiZiel & "." & Dateiendung
                 Else 'wenn: kein Ordner erzeugen
-                    PlotDameZiel = strPfadName & "\" & PlotDameZiel & "." & DateyExportForm
+                    PlotDateiZiel = strPfadName & "\" & PlotDateiZiel & "." & Dateiendung
                 End If
 
                 'Dateizähler erhöhen und in Taskleiste übernehmen
                 ToolStripProgressBar1.Value += 1
 
                 ' gewählte Plot-Datei öffnen
-                If AxScviewer3.LoadFile(PlotDateiZiel) = SCFileError.SCFERR_NOERROR Then
+                If AxScviewer3.LoadFile(strPlotDateiQuelle) = SCFileError.SCFERR_NOERROR Then
 
                     'Stift-Einstellungen
                     AxScviewer3.UsePenTable = My.Settings.PersonalPenSettings
@@ -178,28 +176,28 @@ Partial Public Class Form1
                     AxScviewer3.Rotation = NumericUpDown6.Value
 
                     'Ausgabedatei Info holen
-                    Dim PlotInfoZ As New IO.FileInfo(PlotDameZiel)
+                    Dim PlotInfoVorher As New IO.FileInfo(PlotDateiZiel)
                     ' Export success is judged by comparing the file's last write time before and
                     ' after, as text to the second. A new FileInfo is created afterwards because
                     ' FileInfo keeps the values it has already read.
-                    Dim DateiTyp As String = PlotInfoZ.LastWriteTime.ToString
+                    Dim ZeitVorher As String = PlotInfoVorher.LastWriteTime.ToString
 
                     'Datei schon vorhanden? --> Überschreiben?
                     Dim boolExportDoFlag As Boolean = True 'entscheidet ob Export ausgeführt wird
-                    If PlotInfoZ.Exists = False Then
+                    If PlotInfoVorher.Exists = False Then
                         ' Export errors for new files are caught here. A failure then shows up
                         ' only through the timestamp comparison below.
                         Try
-                            AxScviewer3.Export(PlotDameZiel,
-                                           strFormatForSubfolder, Zoom, ColorDepth, Resol)
+                            AxScviewer3.Export(PlotDateiZiel,
+                                           strExportFormat, Zoom, ColorDepth, Resol)
                         Catch : End Try
                     Else
                         'soll Datei überschrieben werden?
-                        If MsgBox(My.Resources.strFILEALREADYEXISTS & ": '" & PlotDameZiel & "'. " &
+                        If MsgBox(My.Resources.strFILEALREADYEXISTS & ": '" & PlotDateiZiel & "'. " &
                                   My.Resources.strOVERWRITE & "?", vbYesNo + vbQuestion, Me.Text) = vbYes Then
                             'Datei wird überschrieben
-                            AxScviewer3.Export(PlotDameZiel,
-                                           strFormatForSubfolder, Zoom, ColorDepth, Resol)
+                            AxScviewer3.Export(PlotDateiZiel,
+                                           strExportFormat, Zoom, ColorDepth, Resol)
                         Else
                             ' A declined overwrite clears the flag, so no failure message is shown
                             ' for this file.
@@ -209,22 +207,22 @@ Partial Public Class Form1
 
 
                     'Info Ausgabedatei holen
-                    Dim PlotInfoXYZ As New IO.FileInfo(PlotDameZiel)
+                    Dim PlotInfoNachher As New IO.FileInfo(PlotDateiZiel)
                     ' The fresh timestamp is compared with the one taken before Export. An
                     ' unchanged value after an intended export is reported as a file that could
                     ' not be created.
-                    Dim DateiTypXYZ As String = PlotInfoXYZ.LastWriteTime.ToString
+                    Dim ZeitNachher As String = PlotInfoNachher.LastWriteTime.ToString
                     'Testen ob Datei erstellt wurde
-                    If boolExportDoFlag = True And DateiTyp = DateiTypXYZ Then
+                    If boolExportDoFlag = True And ZeitVorher = ZeitNachher Then
                         MsgBox(My.Resources.strPLOTCONVERTER & ": " & My.Resources.strFILEACCESSDENIED &
-                               "!" & vbCrLf & vbCrLf & "'" & PlotDameZiel & "' " & My.Resources.strCOULDNOTBECREATED & "!",
+                               "!" & vbCrLf & vbCrLf & "'" & PlotDateiZiel & "' " & My.Resources.strCOULDNOTBECREATED & "!",
                                MsgBoxStyle.Exclamation, Me.Text)
                     End If
 
                     'aktuelle Datei wieder schliessen
                     AxScviewer3.CloseFile()
                 Else
-                    MsgBox(My.Resources.strNOPLOTFILE & "!" & vbCrLf & vbCrLf & "'" & PlotDateiZiel & "'",
+                    MsgBox(My.Resources.strNOPLOTFILE & "!" & vbCrLf & vbCrLf & "'" & strPlotDateiQuelle & "'",
                            MsgBoxStyle.Exclamation, Me.Text)
                 End If
 
@@ -349,8 +347,7 @@ Partial Public Class Form1
 
                 ' Formats are separated by commas. One unknown name rejects the whole command
                 ' line.
-                Dim strCMDLinePeaces As String() = Split(strCMDLineTemp, ",")
-                arrDateiformat = strCMDLinePeaces
+                arrDateiformat = Split(strCMDLineTemp, ",")
                 For iDateiformat As Integer = 0 To UBound(arrDateiformat)
                     arrDateiformat(iDateiformat) = Trim(arrDateiformat(iDateiformat))
                     If arrDateiformat(iDateiformat) <> "bmp" And
@@ -435,9 +432,9 @@ Partial Public Class Form1
             End If
 
             'Zwischenspeicher temporär erweitern, um individuelle Einstellungen hineinzuschreiben
-            Dim Penta123 As Object = My.Settings.PersonalPenSettingsCurrent
+            Dim OldPPSCurrent As String = My.Settings.PersonalPenSettingsCurrent
 
-            ' /p replaces the current pen table file for this run. The saved value in Penta123 is
+            ' /p replaces the current pen table file for this run. The saved value in OldPPSCurrent is
             ' written back after the exports. Without /p, UsePenTable keeps whatever the control
             ' already holds.
             If strCMDLine.IndexOf("/p") > -1 Then
@@ -498,7 +495,7 @@ Partial Public Class Form1
 
             ' Ausgabedateien durchlaufen
             For intDatei = 0 To UBound(arrDateiformat)
-                Dim strPlotDameZiel As String = strDateiname
+                Dim strPlotDateiZiel As String = strDateiname
                 Dim Endung As String = Nothing
                 Dim strFormatForSubfolder As String = Nothing
 
@@ -532,9 +529,9 @@ Partial Public Class Form1
                 If strCMDLine.IndexOf("/f") > -1 Then
                     ' This call has no Try, so a failure ends in CMDLineError.
                     System.IO.Directory.CreateDirectory(strPfadName & "\" & strFormatForSubfolder)
-                    strPlotDameZiel = strPfadName & "\" & strFormatForSubfolder & "\" & strPlotDameZiel & "." & Endung
+                    strPlotDateiZiel = strPfadName & "\" & strFormatForSubfolder & "\" & strPlotDateiZiel & "." & Endung
                 Else
-                    strPlotDameZiel = strPfadName & "\" & strPlotDameZiel & "." & Endung
+                    strPlotDateiZiel = strPfadName & "\" & strPlotDateiZiel & "." & Endung
                 End If
 
                 ' Einheit einstellen für DXF
@@ -545,40 +542,40 @@ Partial Public Class Form1
                 End If
 
                 ' Ausgabeinfo holen
-                Dim PlotInfoZ As New IO.FileInfo(strPlotDameZiel)
-                Dim DateiTyp As String = PlotInfoZ.LastWriteTime.ToString
+                Dim PlotInfoVorher As New IO.FileInfo(strPlotDateiZiel)
+                Dim ZeitVorher As String = PlotInfoVorher.LastWriteTime.ToString
 
                 ' Dateiüberschreiben?
                 Dim doExportBool As Boolean = True
                 ' With /o, existing files are overwritten without asking.
                 If strCMDLine.IndexOf("/o") = -1 Then
-                    If PlotInfoZ.Exists = False Then
+                    If PlotInfoVorher.Exists = False Then
                         ' Datei noch nicht vorhanden, also exportieren
-                        AxScviewer3.Export(strPlotDameZiel, arrDateiformat(intDatei),
+                        AxScviewer3.Export(strPlotDateiZiel, arrDateiformat(intDatei),
                            dblZoomF, intColorD, intResoD)
                     Else
                         'Datei vorhanden, also erstmal nachfragen
-                        If MsgBox(My.Resources.strFILEALREADYEXISTS & ": '" & strPlotDameZiel & "'. " &
+                        If MsgBox(My.Resources.strFILEALREADYEXISTS & ": '" & strPlotDateiZiel & "'. " &
                                   My.Resources.strOVERWRITE & "?", vbYesNo + vbQuestion, Me.Text) = vbYes Then
-                            AxScviewer3.Export(strPlotDameZiel, arrDateiformat(intDatei),
+                            AxScviewer3.Export(strPlotDateiZiel, arrDateiformat(intDatei),
                                dblZoomF, intColorD, intResoD)
                         Else
                             doExportBool = False
                         End If
                     End If
                 Else
-                    AxScviewer3.Export(strPlotDameZiel, arrDateiformat(intDatei),
+                    AxScviewer3.Export(strPlotDateiZiel, arrDateiformat(intDatei),
                        dblZoomF, intColorD, intResoD)
                 End If
 
 
                 'Info Ausgabedatei holen
-                Dim PlotInfoXYZ As New IO.FileInfo(strPlotDameZiel)
-                Dim DateiTypXYZ As String = PlotInfoXYZ.LastWriteTime.ToString
+                Dim PlotInfoNachher As New IO.FileInfo(strPlotDateiZiel)
+                Dim ZeitNachher As String = PlotInfoNachher.LastWriteTime.ToString
                 'Testen ob Datei erstellt wurde
-                If doExportBool = True And DateiTyp = DateiTypXYZ Then
+                If doExportBool = True And ZeitVorher = ZeitNachher Then
                     MsgBox(My.Resources.strPLOTCONVERTER & ": " & My.Resources.strFILEACCESSDENIED &
-                           "!" & vbCrLf & vbCrLf & "'" & strPlotDameZiel & "' " & My.Resources.strCOULDNOTBECREATED & "!",
+                           "!" & vbCrLf & vbCrLf & "'" & strPlotDateiZiel & "' " & My.Resources.strCOULDNOTBECREATED & "!",
                            MsgBoxStyle.Exclamation, Me.Text)
                 End If
             Next intDatei
@@ -593,7 +590,7 @@ Partial Public Class Form1
             End If
 
             'Zwischenspeicher wiederherstellen
-            My.Settings.PersonalPenSettingsCurrent = Penta123
+            My.Settings.PersonalPenSettingsCurrent = OldPPSCurrent
 
             'Programm beenden
             Me.Close()

@@ -32,16 +32,16 @@ Partial Public Class Form1
             DeleteFilesFromList1.Enabled = False
             ListView1.AllowDrop = False
 
-            Dim bGridviewFill As Boolean = False
+            Dim bListViewFilled As Boolean = False
 
             ' The list is filled here only when the filter text already matched the setting. When
             ' the text had to be replaced, this handler does no fill.
             If Not Me.TextBox1.Text = My.Settings.FileFilter Then
                 Me.TextBox1.Text = My.Settings.FileFilter
-                bGridviewFill = True
+                bListViewFilled = True
             End If
 
-            If bGridviewFill = False Then
+            If bListViewFilled = False Then
                 ListView1_Fill()
             End If
             ' The flag is cleared so the jump to the viewer tab happens only once after an
@@ -163,9 +163,9 @@ Partial Public Class Form1
 
                 ' The Version text is converted to Integer implicitly, so non-numeric text throws
                 ' and ends up in the Catch below.
-                Dim iVSN As Integer = reader.ReadElementContentAsString
+                Dim iVersion As Integer = reader.ReadElementContentAsString
 
-                If iVSN = PersonalPenSettingsVersion Then
+                If iVersion = PersonalPenSettingsVersion Then
                     reader.Close()
                     Return True
                 Else
@@ -285,17 +285,16 @@ Partial Public Class Form1
 
     Public Sub OpenOptions()
 
-        Dim SRs As New FormOptionen
-        SRs.ShowDialog()
-        SRs = Nothing
+        Dim FO As New FormOptionen
+        FO.ShowDialog()
+        FO = Nothing
 
     End Sub
 
     Public Function FileFromPath(ByVal strPath As String) As String
         ' "C:\a\b.plt" gives "b.plt". With no backslash, LastIndexOf returns -1 and the whole
         ' string is returned.
-        Dim strFile As String = strPath.Substring((strPath.LastIndexOfAny("\/")) + 1, (strPath.Length) - strPath.LastIndexOfAny("\/") - 1)
-        Return strFile
+        Return strPath.Substring((strPath.LastIndexOfAny("\/")) + 1, (strPath.Length) - strPath.LastIndexOfAny("\/") - 1)
     End Function
 
     Private Sub File_ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles File1ToolStripMenuItem.Click, File2ToolStripMenuItem.Click, File3ToolStripMenuItem.Click, File4ToolStripMenuItem.Click, File5ToolStripMenuItem.Click, File6ToolStripMenuItem.Click, File1ToolStripMenuItem1.Click, File2ToolStripMenuItem1.Click, File3ToolStripMenuItem1.Click, File4ToolStripMenuItem1.Click, File5ToolStripMenuItem1.Click, File6ToolStripMenuItem1.Click

@@ -35,7 +35,7 @@ Partial Public Class Form1
     Private SaveDir As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\evdeRen PlotManager"
 
     'viewer version
-    Private ViewerVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(Environment.SystemDirectory.ToString & "\scviewer.ocx")
+    Private ViewerVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(Environment.SystemDirectory & "\scviewer.ocx")
     Private ViewerVersion As String = ViewerVersionInfo.FileVersion.Replace(", ", ".")
 
 #End Region

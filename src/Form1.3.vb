@@ -13,9 +13,9 @@ Partial Public Class Form1
 
         ' Errors whose message contains "favorites.xml" are dropped silently, with no message box
         ' and no mail. The match is case-sensitive.
-        If e.Exception.Message.ToString.IndexOf("favorites.xml") = -1 Then
+        If e.Exception.Message.IndexOf("favorites.xml") = -1 Then
             Dim errmess As String = My.Resources.strUNEXPECTEDERROR & ": " & vbNewLine _
-                & e.Exception.Message.ToString
+                & e.Exception.Message
 
             MsgBox(errmess & vbNewLine & vbNewLine & My.Resources.strCONTACTSUPPORT & "!", MsgBoxStyle.Critical, Me.Text)
 

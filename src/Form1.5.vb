@@ -41,10 +41,7 @@ Partial Public Class Form1
         My.Settings.TC2 = TabControl2.SelectedIndex
 
         'Ansichtsmodus: FileList
-        Dim FLMode As Boolean = True
-        ' FLMode is always True, so this tests RadioButton15.Checked alone: 1 is stored for the
-        ' file-list view and 0 otherwise.
-        If FLMode = RadioButton15.Checked Then
+        If RadioButton15.Checked Then
             My.Settings.ListViewMode = 1
         Else
             My.Settings.ListViewMode = 0
@@ -513,8 +510,8 @@ Partial Public Class Form1
         ' Entries 0 to 3 of the favourites menu are fixed items and are kept; only the folder
         ' entries from index 4 onward are removed. Counting down keeps the remaining indices valid
         ' during RemoveAt. With 4 or fewer items the loop does not run.
-        For items As Integer = M4ToolStripMenuItem.DropDownItems.Count - 1 To 4 Step -1
-            M4ToolStripMenuItem.DropDownItems.RemoveAt(items)
+        For idx As Integer = M4ToolStripMenuItem.DropDownItems.Count - 1 To 4 Step -1
+            M4ToolStripMenuItem.DropDownItems.RemoveAt(idx)
         Next
     End Sub
 
@@ -541,7 +538,7 @@ Partial Public Class Form1
                 ' The menu text is the folder path. newFav_Click reads it back through
                 ' sender.ToString, which for a ToolStripItem returns Text, so the caption must
                 ' stay the bare path.
-                Dim tsp As ToolStripMenuItem = M4ToolStripMenuItem.DropDownItems.Add(FolderList.Item(i).ToString)
+                Dim tsp As ToolStripMenuItem = M4ToolStripMenuItem.DropDownItems.Add(FolderList.Item(i))
                 AddHandler tsp.Click, AddressOf newFav_Click
             Next
         End If
@@ -585,7 +582,7 @@ Partial Public Class Form1
             For i As Integer = 0 To FolderList.Count - 1
                 With MyXMLWriter
                     .WriteStartElement("Favorite")
-                    .WriteElementString("Folder", FolderList.Item(i).ToString)
+                    .WriteElementString("Folder", FolderList.Item(i))
                     .WriteEndElement()
                 End With
             Next
@@ -685,7 +682,7 @@ Partial Public Class Form1
                         .WriteStartElement("ListViewItem")
                         ' The element name File must match what FileListRead searches for with
                         ' ReadToFollowing.
-                        .WriteElementString("File", ListView1.Items(i).Text.ToString)
+                        .WriteElementString("File", ListView1.Items(i).Text)
                         .WriteEndElement()
                     End With
                 Next

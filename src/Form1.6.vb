@@ -287,16 +287,16 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub ListView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView1.KeyDown
         Try
-            Dim NE As Integer = ListView1.SelectedItems(0).SubItems(3).Text.ToString()
-            If e.KeyCode = Keys.Left And CDec(NE) > NumericUpDown2.Minimum Then
-                NE = NE - 1
-                ListView1.SelectedItems(0).SubItems(3).Text = NE.ToString()
-                NumericUpDown2.Value = NE
+            Dim Copies As Integer = ListView1.SelectedItems(0).SubItems(3).Text
+            If e.KeyCode = Keys.Left And Copies > NumericUpDown2.Minimum Then
+                Copies = Copies - 1
+                ListView1.SelectedItems(0).SubItems(3).Text = Copies.ToString()
+                NumericUpDown2.Value = Copies
             End If
-            If e.KeyCode = Keys.Right And CDec(NE) < NumericUpDown2.Maximum Then
-                NE = NE + 1
-                ListView1.SelectedItems(0).SubItems(3).Text = NE.ToString()
-                NumericUpDown2.Value = NE
+            If e.KeyCode = Keys.Right And Copies < NumericUpDown2.Maximum Then
+                Copies = Copies + 1
+                ListView1.SelectedItems(0).SubItems(3).Text = Copies.ToString()
+                NumericUpDown2.Value = Copies
             End If
 
             DateienZaehlenPM()
@@ -347,7 +347,7 @@ Partial Public Class Form1
         Dim lvc As ListView.SelectedListViewItemCollection = lv.SelectedItems
         Dim lvi As ListViewItem
 
-        Dim iSelectedItemIndex As Integer
+        Dim iItemCount As Integer
         Dim idy As Integer
         Dim iFindSub As Integer
         Dim itemIdx As Integer
@@ -369,18 +369,18 @@ Partial Public Class Form1
             End If
 
             'Select Item Index
-            iSelectedItemIndex = ListView1.Items.Count
+            iItemCount = ListView1.Items.Count
 
             'Get Item of ListView and compare
             For itemIdx = 0 To ListView1.Items.Count - 1
                 ' iFindSub becomes the 1-based position of the last row with the same text, and
-                ' iSelectedItemIndex holds the row count. Example: the label ends in "3/10".
+                ' iItemCount holds the row count. Example: the label ends in "3/10".
                 lvi = ListView1.Items(itemIdx)
                 If lvi.Text = lvc(0).Text Then iFindSub = itemIdx + 1
             Next itemIdx
 
             'Update Labelname
-            Label28.Text = My.Resources.strFILE & ": " & iFindSub & "/" & iSelectedItemIndex
+            Label28.Text = My.Resources.strFILE & ": " & iFindSub & "/" & iItemCount
 
             'Update Progressbar
             ToolStripProgressBar1.Value = 0
@@ -448,7 +448,7 @@ Partial Public Class Form1
                 Try
                     ' Copies text that is not numeric or is out of the up-down's range throws, and
                     ' the value falls back to 0.
-                    NumericUpDown2.Value = CInt(lvc(0).SubItems(3).Text.ToString())
+                    NumericUpDown2.Value = CInt(lvc(0).SubItems(3).Text)
                 Catch
                     NumericUpDown2.Value = 0
                 End Try
@@ -468,7 +468,7 @@ Partial Public Class Form1
                 NoFileSelected()
 
                 'Update Labeltext
-                Label28.Text = My.Resources.strFILE & ": " & iFindSub & "/" & iSelectedItemIndex & " - " & My.Resources.strNOPLOTFILE & "!"
+                Label28.Text = My.Resources.strFILE & ": " & iFindSub & "/" & iItemCount & " - " & My.Resources.strNOPLOTFILE & "!"
 
                 lvc(0).Checked = False
 
@@ -477,14 +477,14 @@ Partial Public Class Form1
                 NoFileSelected()
 
                 'Update Labeltext
-                Label28.Text = My.Resources.strFILE & ": " & iFindSub & "/" & iSelectedItemIndex & " - " & My.Resources.strNOPLOTFILE & "!"
+                Label28.Text = My.Resources.strFILE & ": " & iFindSub & "/" & iItemCount & " - " & My.Resources.strNOPLOTFILE & "!"
 
                 ' With RadioButton2 checked, a non-plot file keeps its copies editor enabled.
                 ' NoFileSelected leaves those controls alone in that mode.
                 NumericUpDown2.Enabled = True
 
                 Try
-                    NumericUpDown2.Value = CInt(lvc(0).SubItems(3).Text.ToString())
+                    NumericUpDown2.Value = CInt(lvc(0).SubItems(3).Text)
                 Catch
                     NumericUpDown2.Value = 0
                 End Try

@@ -243,40 +243,39 @@ Partial Public Class Form1
         Try
             ' This uses the same unit conversion and rounding as MenuON, but for AxScviewer1 and
             ' the side labels.
-            Dim FilePaperExtent As Double
-            Dim V1, V2 As Double
-            Dim VH As Double
+            Dim PaperW As Double
+            Dim DrawW, DrawH As Double
+            Dim PaperH As Double
             Dim Units As Double = 1
             Dim UnitStr As String = My.Resources.strMILLIMETER
             Dim NumFormat As String = "#0"
             'Einheiten
             If My.Settings.Units = 1 Then Units = 25.4 : UnitStr = My.Resources.strINCH : NumFormat = "#0.##"
-            AxScviewer1.GetPaperSize(FilePaperExtent, VH) 'papier
-            AxScviewer1.GetRotatedFileExtent(V1, V2) 'zeichnungsgröße
-            FilePaperExtent = Format(FilePaperExtent / 40 / Units, NumFormat)
-            VH = Format(VH / 40 / Units, NumFormat)
-            V1 = Format(V1 / 40 / Units, NumFormat)
-            V2 = Format(V2 / 40 / Units, NumFormat)
-            Dim pvFile = AxScviewerCurrentFile
+            AxScviewer1.GetPaperSize(PaperW, PaperH) 'papier
+            AxScviewer1.GetRotatedFileExtent(DrawW, DrawH) 'zeichnungsgröße
+            PaperW = Format(PaperW / 40 / Units, NumFormat)
+            PaperH = Format(PaperH / 40 / Units, NumFormat)
+            DrawW = Format(DrawW / 40 / Units, NumFormat)
+            DrawH = Format(DrawH / 40 / Units, NumFormat)
             ' FileInfo throws when the current file path is missing or invalid. That exception, or
             ' any other here, falls through to the catch and shows the no-file state.
-            Dim pvFileinfo As New System.IO.FileInfo(pvFile)
+            Dim pvFileinfo As New System.IO.FileInfo(AxScviewerCurrentFile)
             ToolTip1.SetToolTip(Label3, pvFileinfo.FullName)
             Label3.Text = pvFileinfo.Name
             'ausrichtung
-            If V2 > V1 Then
+            If DrawH > DrawW Then
                 Label9.Text = My.Resources.strPORTRAIT
             Else
                 Label9.Text = My.Resources.strLANDSCAPE
             End If
             'papiergröße
-            If FilePaperExtent <> 0 And VH <> 0 Then
-                Label5.Text = FilePaperExtent & " x " & VH & " " & UnitStr
+            If PaperW <> 0 And PaperH <> 0 Then
+                Label5.Text = PaperW & " x " & PaperH & " " & UnitStr
             Else : Label5.Text = My.Resources.strNOTDEFINED
             End If
             'zeichnungsgröße
-            If V1 <> 0 And V2 <> 0 Then
-                Label7.Text = V1 & " x " & V2 & " " & UnitStr
+            If DrawW <> 0 And DrawH <> 0 Then
+                Label7.Text = DrawW & " x " & DrawH & " " & UnitStr
             Else : Label7.Text = My.Resources.strNOTDEFINED : Label9.Text = My.Resources.strNOTDEFINED
             End If
         Catch
@@ -325,9 +324,9 @@ Partial Public Class Form1
             ' Column 3 holds the plot count as text. Rows reading "0" are left out of both totals.
             ' Non-numeric text makes CInt throw. For example, counts "2", "0" and "3" give 2 files
             ' and 5 plots.
-            If ListView1.Items(i).SubItems(3).Text.ToString <> "0" Then
+            If ListView1.Items(i).SubItems(3).Text <> "0" Then
                 FilesCount += 1
-                PlotsCount += CInt(ListView1.Items(i).SubItems(3).Text.ToString)
+                PlotsCount += CInt(ListView1.Items(i).SubItems(3).Text)
             End If
         Next
         Label14.Text = FilesCount.ToString
@@ -344,7 +343,7 @@ Partial Public Class Form1
         Dim i As Integer
         ' This uses the same "0" exclusion as DateienZaehlenPM, but counts files only.
         For i = 0 To ListView1.Items.Count - 1
-            If ListView1.Items(i).SubItems(3).Text.ToString <> "0" Then
+            If ListView1.Items(i).SubItems(3).Text <> "0" Then
                 FilesCount = FilesCount + 1
             End If
         Next

@@ -288,8 +288,6 @@ Restart:
         ' The extent is read after loading or a page change, because it depends on the current
         ' page.
         Viewer.GetRotatedFileExtent(Width, Height)
-        Width = Width
-        Height = Height
 
         If Height > Width Then
             If My.Settings.PVR_AutoRotation Then

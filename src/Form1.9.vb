@@ -5,7 +5,7 @@ Partial Public Class Form1
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
         'KEINE DATEIEN AUSGEWÄHLT
-        If CInt(Label16.Text.ToString) < 1 Then
+        If CInt(Label16.Text) < 1 Then
             ' Label16 must hold a whole number. Otherwise CInt throws.
             MsgBox(My.Resources.strPLOTMANAGER & ": " & My.Resources.strNOFILESSELECTED & "!", MsgBoxStyle.Exclamation, Text)
             Exit Sub
@@ -33,7 +33,7 @@ Partial Public Class Form1
         ToolStripProgressBar1.Value = 0
         ToolStripProgressBar1.Minimum = 0
         ' The bar is raised once per printed copy.
-        ToolStripProgressBar1.Maximum = CInt(Label16.Text.ToString)
+        ToolStripProgressBar1.Maximum = CInt(Label16.Text)
         ToolStripProgressBar1.Visible = True
 
         '"Alternative Systembefehle verwenden"
@@ -65,12 +65,10 @@ Partial Public Class Form1
         For i = 0 To ListView1.Items.Count - 1
 
             'NUR DATEIEN MIT KOPIEN
-            If ListView1.Items(i).SubItems(3).Text.ToString <> "0" And ListView1.Items(i).SubItems(3).Text.ToString <> "-" Then
-
-                Dim FLAG_CUSTOM As Boolean = True
+            If ListView1.Items(i).SubItems(3).Text <> "0" And ListView1.Items(i).SubItems(3).Text <> "-" Then
 
                 '###KOMPLETTE DATEI###
-                If FLAG_CUSTOM = RadioButton15.Checked Then
+                If RadioButton15.Checked Then
 
                     'INKLUSIVE PFAD
                     STR_FILENAME = ListView1.Items(i).Text
@@ -96,7 +94,7 @@ Partial Public Class Form1
                 End If
 
                 'KOPIEN DER AUSGEWÄHLTEN DATEI
-                For j As Integer = 1 To CInt(ListView1.Items(i).SubItems(3).Text.ToString)
+                For j As Integer = 1 To CInt(ListView1.Items(i).SubItems(3).Text)
 
                     'FORTSCHRITT
                     ToolStripProgressBar1.Value += 1
@@ -205,7 +203,7 @@ Partial Public Class Form1
                                     MsgBox(My.Resources.strPRINTERDIALOG &
                                            ":" & ControlChars.NewLine & ControlChars.NewLine &
                                            Dateiname & ControlChars.NewLine & ControlChars.NewLine &
-                                           My.Resources.strPAGE & ": " & CInt(k + 1) & "/" & AxScviewer3.GetNumPages, vbInformation, Me.Text)
+                                           My.Resources.strPAGE & ": " & k + 1 & "/" & AxScviewer3.GetNumPages, vbInformation, Me.Text)
 
                                 End If
 
@@ -337,13 +335,11 @@ Partial Public Class Form1
             For iRec As Integer = 0 To ListView1.Items.Count - 1
 
                 'NUR DATEIEN MIT KOPIEN
-                If ListView1.Items(iRec).SubItems(3).Text.ToString <> "0" And ListView1.Items(iRec).SubItems(3).Text.ToString <> "-" Then
+                If ListView1.Items(iRec).SubItems(3).Text <> "0" And ListView1.Items(iRec).SubItems(3).Text <> "-" Then
 
                     'CHECKBOXEN
-                    Dim FLAG_CUSTOM As Boolean = True
-
                     '###KOMPLETTE DATEI###
-                    If FLAG_CUSTOM = RadioButton15.Checked Then
+                    If RadioButton15.Checked Then
 
                         'FELDOPERATION
                         STR_RECORD_FILENAME = ListView1.Items(iRec).Text
@@ -363,7 +359,7 @@ Partial Public Class Form1
                     If AxScviewer3.LoadFile(Dateiname) = SCVIEWERLib.SCFileError.SCFERR_NOERROR Then
 
                         'SEITENANZAHL AKTUALISIEREN
-                        SUM_PAGES = SUM_PAGES + AxScviewer3.GetNumPages * CInt(ListView1.Items(iRec).SubItems(3).Text.ToString)
+                        SUM_PAGES = SUM_PAGES + AxScviewer3.GetNumPages * CInt(ListView1.Items(iRec).SubItems(3).Text)
 
                         'IN DER AUSGEWÄHLTE DATEI DIE EINZELNEN BLÄTTER ANSPRECHEN (GEÄNDERT AM 16.01.2012)
                         For j As Integer = 0 To AxScviewer3.GetNumPages - 1
@@ -382,7 +378,7 @@ Partial Public Class Form1
                             ATOD_Y0 = CDbl(Format(ATOD_Y0 / 40 / FormatConvFact, STR_FORMAT))
 
                             'PLANFLÄCHE INKLUSIVE MULTIPLE COPIES AUFSUMMIEREN
-                            Dim DR_AREA As Double = ATOD_X0 * ATOD_Y0 * CDbl(ListView1.Items(iRec).SubItems(3).Text.ToString) / FormatConvFactArea / FormatConvFactArea
+                            Dim DR_AREA As Double = ATOD_X0 * ATOD_Y0 * CDbl(ListView1.Items(iRec).SubItems(3).Text) / FormatConvFactArea / FormatConvFactArea
 
                             ' Each page's area is rounded to two decimals before it is added, so
                             ' the total matches the sum of the shown values.
@@ -401,7 +397,7 @@ Partial Public Class Form1
                             Dim STR_DRAWINGAREA As String = Nothing
 
                             ' Comparing a Double with Nothing compares it with 0. A paper side of
-                            ' 0, including one rounded down to 0 at 377, is shown as "not defined"
+                            ' 0, including one that the formatting above rounds down to 0, is shown as "not defined"
                             ' in red.
                             If PaperWidth <> Nothing And PaperHeight <> Nothing Then
                                 STR_PAPERSIZE = PaperWidth & " x " & PaperHeight
@@ -420,7 +416,7 @@ Partial Public Class Form1
                                 STR_DRAWINGAREA = "<font color=" & ControlChars.Quote & "#FF0000" & ControlChars.Quote & ">" & Format(DR_AREA, FormatDecimalPoint) & "</font>"
                             End If
 
-                            PLOTMANAGER_SR.WriteLine("<tr><td class=field_l>" & ListView1.Items(iRec).Text & "</td><td class=field_r><div align=right>" & CInt(j + 1) & "/" & AxScviewer3.GetNumPages & "</div></td><td class=field_r>" & STR_PAPERSIZE & "</td><td class=field_r>" & STR_DRAWINGSIZE & "</td><td class=field_r>" & STR_PAGEORIENTATION & "</td><td class=field_r><div align=right>" & STR_DRAWINGAREA & "</div></td><td class=field_r><div align=right>" & ListView1.Items(iRec).SubItems(3).Text.ToString & "</div></td></tr>")
+                            PLOTMANAGER_SR.WriteLine("<tr><td class=field_l>" & ListView1.Items(iRec).Text & "</td><td class=field_r><div align=right>" & j + 1 & "/" & AxScviewer3.GetNumPages & "</div></td><td class=field_r>" & STR_PAPERSIZE & "</td><td class=field_r>" & STR_DRAWINGSIZE & "</td><td class=field_r>" & STR_PAGEORIENTATION & "</td><td class=field_r><div align=right>" & STR_DRAWINGAREA & "</div></td><td class=field_r><div align=right>" & ListView1.Items(iRec).SubItems(3).Text & "</div></td></tr>")
 
                         Next
 
@@ -460,7 +456,7 @@ Partial Public Class Form1
         For iReset As Integer = 0 To ListView1.Items.Count - 1
 
             'KOPIEN ZURÜCKSETZEN
-            If ListView1.Items(iReset).SubItems(3).Text.ToString <> "-" Then
+            If ListView1.Items(iReset).SubItems(3).Text <> "-" Then
 
                 'KOPIEN ZURÜCKSETZEN
                 ListView1.Items(iReset).SubItems(3).Text = "0"

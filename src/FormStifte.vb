@@ -120,9 +120,8 @@ Public Class FormStifte
         ListView1.Columns.Add(My.Resources.strSTATE, 50, HorizontalAlignment.Center)
         ListView1.Items.Clear()
 
-        Dim XMLFile As String = My.Settings.PersonalPenSettingsCurrent
         Dim reader As XmlReader
-        reader = XmlReader.Create(XMLFile)
+        reader = XmlReader.Create(My.Settings.PersonalPenSettingsCurrent)
 
         Dim count As Integer = 0
         Dim Pen As Integer
@@ -220,24 +219,24 @@ Public Class FormStifte
 
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
 
-        Dim objists As ListView.SelectedListViewItemCollection = CType(sender, ListView).SelectedItems
+        Dim SelectedRows As ListView.SelectedListViewItemCollection = CType(sender, ListView).SelectedItems
 
-        If objists.Count > 0 Then
-            Me.GroupBox3.Text = My.Resources.strEDITSETTINGSFORPEN & " " & objists.Item(0).Text & ":"
+        If SelectedRows.Count > 0 Then
+            Me.GroupBox3.Text = My.Resources.strEDITSETTINGSFORPEN & " " & SelectedRows.Item(0).Text & ":"
             ' Setting Value raises ValueChanged only if the value differs. That handler then
             ' writes the value back to the row and updates the viewers.
-            Me.NumericUpDown1.Value = CDec(objists.Item(0).SubItems(1).Text)
+            Me.NumericUpDown1.Value = CDec(SelectedRows.Item(0).SubItems(1).Text)
             ' The Color column holds a Win32 colour value, the form FromWin32 and ToWin32 use.
-            Me.Button5.BackColor = ColorTranslator.FromWin32(objists.Item(0).SubItems(2).Text)
+            Me.Button5.BackColor = ColorTranslator.FromWin32(SelectedRows.Item(0).SubItems(2).Text)
             Try
                 ' The style number is the combo index (0 solid to 4 dash-dot-dot). An out-of-range
                 ' value is ignored, and the previous selection stays.
-                Me.ComboBox1.SelectedIndex = objists.Item(0).SubItems(3).Text
+                Me.ComboBox1.SelectedIndex = SelectedRows.Item(0).SubItems(3).Text
             Catch
 
             End Try
             ' "0" means off; any other number means on.
-            Me.CheckBox2.Checked = CBool(CInt(objists.Item(0).SubItems(4).Text))
+            Me.CheckBox2.Checked = CBool(CInt(SelectedRows.Item(0).SubItems(4).Text))
 
         End If
     End Sub
@@ -255,8 +254,7 @@ Public Class FormStifte
             ColorDialog1.Reset()
             ColorDialog1.FullOpen = True
             ColorDialog1.Color = ColorTranslator.FromWin32(ListView1.SelectedItems.Item(0).SubItems(2).Text)
-            Dim MYRESPONSE As Windows.Forms.DialogResult = ColorDialog1.ShowDialog
-            If MYRESPONSE = Windows.Forms.DialogResult.OK Then
+            If ColorDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ListView1.SelectedItems.Item(0).SubItems(2).Text = ColorTranslator.ToWin32(ColorDialog1.Color)
                 Button5.BackColor = ColorTranslator.FromWin32(ListView1.SelectedItems.Item(0).SubItems(2).Text)
             End If
@@ -302,8 +300,7 @@ Public Class FormStifte
         SaveFileDialog1.Reset()
         SaveFileDialog1.InitialDirectory = My.Settings.FD_PenSetFile
         SaveFileDialog1.Filter = My.Resources.strPERSONALPENSETTINGS & " (*.xml)|*.xml"
-        Dim MYRESPONSE As Windows.Forms.DialogResult = Me.SaveFileDialog1.ShowDialog
-        If MYRESPONSE = Windows.Forms.DialogResult.OK Then
+        If Me.SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Remembers only the folder, the part before the last backslash, for the next Save As.
             My.Settings.FD_PenSetFile = SaveFileDialog1.FileName.Substring(0, SaveFileDialog1.FileName.LastIndexOfAny("\/"))
             My.Settings.PersonalPenSettingsCurrent = SaveFileDialog1.FileName
