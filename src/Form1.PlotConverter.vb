@@ -434,9 +434,9 @@ Partial Public Class Form1
             'Zwischenspeicher temporär erweitern, um individuelle Einstellungen hineinzuschreiben
             Dim OldPPSCurrent As String = My.Settings.PersonalPenSettingsCurrent
 
-            ' /p replaces the current pen table file for this run. The saved value in OldPPSCurrent is
-            ' written back after the exports. Without /p, UsePenTable keeps whatever the control
-            ' already holds.
+            ' /p replaces the current pen table file for this run. The saved value in
+            ' OldPPSCurrent is written back after the exports. Without /p, UsePenTable keeps
+            ' whatever the control already holds.
             If strCMDLine.IndexOf("/p") > -1 Then
                 strCMDLineTemp = Nothing
                 strCMDLineTemp = Mid(strCMDLineGiven, strCMDLine.IndexOf("/p") + 4)

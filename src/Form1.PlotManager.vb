@@ -397,8 +397,8 @@ Partial Public Class Form1
                             Dim STR_DRAWINGAREA As String = Nothing
 
                             ' Comparing a Double with Nothing compares it with 0. A paper side of
-                            ' 0, including one that the formatting above rounds down to 0, is shown as "not defined"
-                            ' in red.
+                            ' 0, including one that the formatting above rounds down to 0, is
+                            ' shown as "not defined" in red.
                             If PaperWidth <> Nothing And PaperHeight <> Nothing Then
                                 STR_PAPERSIZE = PaperWidth & " x " & PaperHeight
                             Else

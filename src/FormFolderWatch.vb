@@ -48,8 +48,8 @@ Public Class FormFolderWatch
 
     ''' <summary>
     ''' Runs on this form's thread (SynchronizingObject), so the files are handled one after the
-    ''' other. A plot file goes unchanged to the printer chosen in the Plot Manager tab and is then deleted; any
-    ''' other file is left in the folder.
+    ''' other. A plot file goes unchanged to the printer chosen in the Plot Manager tab and is then
+    ''' deleted; any other file is left in the folder.
     ''' </summary>
     Private Sub FileSystemWatcher1_Created(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcher1.Created
         Dim strResult As String
